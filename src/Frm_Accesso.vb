@@ -11,6 +11,11 @@ Partial Public Class Frm_Accesso
     End Sub
 
     Private Sub Frm_Accesso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Gli orari sono scritti e convertiti con CDate come hh.mm.ss (Calcolo_Fuso): separatore
+        ' delle ore "." come nel formato italiano di Windows, che la cultura it-IT di Mono non ha.
+        Dim cultura As Globalization.CultureInfo = CType(Globalization.CultureInfo.CurrentCulture.Clone(), Globalization.CultureInfo)
+        cultura.DateTimeFormat.TimeSeparator = "."
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
         PERCORSO_MDB = Percorso_Database()
         LBL_Versione.Text = "Versione: " & SOFTWARE_VERSIONE
         LBL_Nome.Text = "ElreZo Map"

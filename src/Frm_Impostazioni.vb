@@ -124,8 +124,8 @@ Public Class Frm_Impostazioni
             ' e lo preseleziona.
             Numero_Predefinito = "0"
             Numero_Chiamare = ""
-            FileINI.a.Write(PERCORSO_INI, "Numero", "Numero", Numero_Chiamare)
-            FileINI.a.Write(PERCORSO_INI, "Numero", "Predefinito", Numero_Predefinito)
+            FileINI.Ini.Write(PERCORSO_INI, "Numero", "Numero", Numero_Chiamare)
+            FileINI.Ini.Write(PERCORSO_INI, "Numero", "Predefinito", Numero_Predefinito)
         End If
 
     End Sub
@@ -374,12 +374,12 @@ Public Class Frm_Impostazioni
         Else
             Seriale_Avvio = 0
         End If
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "COM", Seriale_COM)
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "Velocità", Seriale_Velocità)
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "Dati", Seriale_Dati)
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "Stop", Seriale_Stop)
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "parità", Seriale_Parità)
-        FileINI.a.Write(PERCORSO_INI, "Seriale", "avvio", Seriale_Avvio)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "COM", Seriale_COM)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "Velocità", Seriale_Velocità)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "Dati", Seriale_Dati)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "Stop", Seriale_Stop)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "parità", Seriale_Parità)
+        FileINI.Ini.Write(PERCORSO_INI, "Seriale", "avvio", Seriale_Avvio)
         Close()
     End Sub
 

@@ -126,8 +126,8 @@ Partial Public Class Frm_Menu
             Else
                 Numero_Chiamare = ""
                 Numero_Predefinito = "0"
-                FileINI.Istanza.Write(PERCORSO_INI, "Numero", "Numero", Numero_Chiamare)
-                FileINI.Istanza.Write(PERCORSO_INI, "Numero", "Predefinito", Numero_Predefinito)
+                FileINI.Ini.Write(PERCORSO_INI, "Numero", "Numero", Numero_Chiamare)
+                FileINI.Ini.Write(PERCORSO_INI, "Numero", "Predefinito", Numero_Predefinito)
                 StatusBar_Nominativo.Text = "Nominativo: -"
             End If
         End If

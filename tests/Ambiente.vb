@@ -1,0 +1,97 @@
+Imports System.IO
+Imports System.Windows.Forms
+
+''' <summary>
+''' The folder beside the program (Application.StartupPath: the runner is copied there) and a
+''' clean start for each test: no settings files, an empty Utenti.mdb, the module variables as
+''' the program starts them.
+''' </summary>
+Public Module Ambiente
+
+    Public ReadOnly Property Cartella As String
+        Get
+            Return Application.StartupPath
+        End Get
+    End Property
+
+    Public Function File_Programma(ByVal nome As String) As String
+        Return Path.Combine(Cartella, nome)
+    End Function
+
+    Public Sub Preparazione()
+        For Each nome As String In {"Impostazioni.ini", "Localizzatore.ini", "Coordinata.txt", "Download.txt", "GPRMC.nme", "Polyline.txt", "Utente.txt"}
+            File.Delete(File_Programma(nome))
+        Next
+        File.Copy(File_Programma("Utenti.vuoto"), File_Programma("Utenti.mdb"), True)
+        ACCESSO = ""
+        FUNZIONE = ""
+        FUNZIONE_TMP = ""
+        FUNZIONE_OK = False
+        FUNZIONE_STR = ""
+        FUNZIONE_TENTATIVI = 0
+        TIMEOUT_FUNZIONE_ON = TIMOUT
+        DATA_ORA_NOW_TIMEOUT = False
+        CONCATENA_IMPOSTAZIONI = False
+        CHIEDI_VERSIONE = False
+        INVIO_NUMCHR = 1
+        letto_concatena = ""
+        FIRMWARE_VERSIONE = "0"
+        PULSANTE = ""
+        PERCORSO_FILE_PLAYER = ""
+        FILE_APERTO = False
+        COORDINATE_QUANTI = 0
+        FrmMenu = Nothing
+    End Sub
+
+    ''' <summary>Runs SQL on Utenti.mdb through the program's own ADO stand-in.</summary>
+    Public Sub Esegui_SQL(ByVal sql As String)
+        Conn_CreaApri(File_Programma("Utenti.mdb"))
+        RS_Crea(RS)
+        RS_Apri(RS, CONN, sql)
+        Conn_ChiudiDistruggi()
+    End Sub
+
+    Public Function Conta_Righe(ByVal sql As String) As Integer
+        Conn_CreaApri(File_Programma("Utenti.mdb"))
+        RS_Crea(RS)
+        RS_Apri(RS, CONN, sql)
+        Do Until RS_FineSN(RS)
+            Conta_Righe += 1
+            RS_Next(RS)
+        Loop
+        RS_Chiudi(RS)
+        Conn_ChiudiDistruggi()
+    End Function
+
+    ''' <summary>Steps that log in on Frm_Accesso and wait for Frm_Menu.</summary>
+    Public Function Accedi(ByVal copione As Copione, ByVal login As Frm_Accesso, ByVal utente As String, ByVal password As String) As Copione
+        Return copione.Fai(Sub()
+                               login.TXT_User.Text = utente
+                               login.TXT_Password.Text = password
+                               login.BT_OK.PerformClick()
+                           End Sub) _
+            .Aspetta("Frm_Menu aperto", Function() FrmMenu IsNot Nothing AndAlso FrmMenu.Visible)
+    End Function
+
+End Module
+
+Public Module Azioni
+
+    ''' <summary>Clicks a toolbar button of Frm_Menu as the mouse does: a toggle flips first.</summary>
+    Public Sub Premi(ByVal pulsante As ToolBarButton)
+        If Not pulsante.Enabled Then Throw New InvalidOperationException("Pulsante disattivato: " & pulsante.ToolTipText)
+        If pulsante.Style = ToolBarButtonStyle.ToggleButton Then pulsante.Pushed = Not pulsante.Pushed
+        Dim evento As New ToolBarButtonClickEventArgs(pulsante)
+        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pulsante.Parent, {evento})
+    End Sub
+
+    Public Function Aggiungi_Account(ByVal utente As String, ByVal password As String, ByVal gruppo As String) As String
+        Esegui_SQL("INSERT INTO accessi (Username, Psw, admin_guest) VALUES ('" & utente & "', '" & Codifica_Password(password) & "', '" & gruppo & "')")
+        Return utente
+    End Function
+
+    Public Sub Aggiungi_Numero(ByVal nome As String, ByVal numero As String)
+        Esegui_SQL("INSERT INTO Utente (Nominativo, Numero) VALUES ('" & nome & "', '" & numero & "')")
+    End Sub
+
+End Module
