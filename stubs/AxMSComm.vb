@@ -29,6 +29,7 @@ Namespace Global.AxMSCommLib
         Private ReadOnly ricevuti As New StringBuilder
         Private WithEvents Timer_Evento As New System.Windows.Forms.Timer With {.Interval = 10}
         Private in_evento As Boolean
+        Private letture As Integer
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -125,22 +126,23 @@ Namespace Global.AxMSCommLib
                     If InputLen > 0 Then quanti = Math.Min(quanti, InputLen)
                     Dim testo As String = ricevuti.ToString(0, quanti)
                     ricevuti.Remove(0, quanti)
+                    letture += 1
                     Return testo
                 End SyncLock
             End Get
         End Property
 
-        ' Raises OnComm while received data waits, as long as each event takes some of it.
+        ' Raises OnComm while received data waits, as long as each event takes some of it, for
+        ' at most a tenth of a second per tick so that the form stays responsive.
         Private Sub Timer_Evento_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer_Evento.Tick
             If in_evento Then Exit Sub
             in_evento = True
             Try
-                Dim prima As Integer = InBufferCount
-                While PortOpen AndAlso prima > 0 AndAlso prima >= RThreshold
+                Dim fine As DateTime = Now.AddMilliseconds(100)
+                While PortOpen AndAlso InBufferCount > 0 AndAlso InBufferCount >= RThreshold AndAlso Now < fine
+                    Dim prima As Integer = letture
                     RaiseEvent OnComm(Me, EventArgs.Empty)
-                    Dim dopo As Integer = InBufferCount
-                    If dopo >= prima Then Exit While
-                    prima = dopo
+                    If letture = prima Then Exit While
                 End While
             Finally
                 in_evento = False

@@ -41,6 +41,7 @@ Public Module Ambiente
         FILE_APERTO = False
         COORDINATE_QUANTI = 0
         FrmMenu = Nothing
+        Environment.CurrentDirectory = Cartella
     End Sub
 
     ''' <summary>Runs SQL on Utenti.mdb through the program's own ADO stand-in.</summary>
@@ -92,6 +93,26 @@ Public Module Azioni
 
     Public Sub Aggiungi_Numero(ByVal nome As String, ByVal numero As String)
         Esegui_SQL("INSERT INTO Utente (Nominativo, Numero) VALUES ('" & nome & "', '" & numero & "')")
+    End Sub
+
+End Module
+
+Public Module Dialoghi_File
+
+    Private Function Campo(Of T)(ByVal dialogo As FileDialog, ByVal nome As String) As T
+        Return CType(GetType(FileDialog).GetField(nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialogo), T)
+    End Function
+
+    ''' <summary>True while Mono's window of the file dialog is shown.</summary>
+    Public Function Aperto(ByVal dialogo As FileDialog) As Boolean
+        Dim finestra As Form = Campo(Of Form)(dialogo, "form")
+        Return finestra IsNot Nothing AndAlso finestra.Visible
+    End Function
+
+    ''' <summary>Types the file name into the dialog and presses its Open/Save button.</summary>
+    Public Sub Scegli(ByVal dialogo As FileDialog, ByVal percorso As String)
+        Campo(Of ComboBox)(dialogo, "fileNameComboBox").Text = percorso
+        Campo(Of Button)(dialogo, "openSaveButton").PerformClick()
     End Sub
 
 End Module

@@ -19,7 +19,7 @@ Public Class Copione
     Private radice As Form
     Private ReadOnly viste As New HashSet(Of Form)
     Private WithEvents orologio As New Timer With {.Interval = 20}
-    Public Property Attesa_Massima As Integer = 60
+    Public Property Attesa_Massima As Integer = 20
 
     Public Function Aspetta(ByVal descrizione As String, ByVal condizione As Func(Of Boolean)) As Copione
         passi.Add(New KeyValuePair(Of String, Func(Of Boolean))(descrizione, condizione))
@@ -95,6 +95,12 @@ Public Class Copione
         If errore IsNot Nothing Then Throw New Xunit.Sdk.XunitException(errore & vbLf & "Messaggi: " & String.Join(" | ", Messaggi))
     End Sub
 
+    ' What the main form shows, for a timeout's message.
+    Private Shared Function Stato() As String
+        If FrmMenu Is Nothing OrElse FrmMenu.IsDisposed Then Return ""
+        Return vbLf & "Stato: " & FrmMenu.StatusBar_PC.Text & " | " & FrmMenu.StatusPanel_DataOra.Text & " | " & FrmMenu.StatusBar_Info.Text & " | FUNZIONE=" & AscW(FUNZIONE) & " OK=" & FUNZIONE_OK & vbLf & "LOG: " & Right(FrmMenu.TXT_LOG.Text, 600)
+    End Function
+
     Private Sub Eccezione(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
         If errore Is Nothing Then errore = "Eccezione nel programma: " & e.Exception.ToString()
         chiusura = True
@@ -122,7 +128,7 @@ Public Class Copione
             inizio_passo = Now
         ElseIf (Now - inizio_passo).TotalSeconds > Attesa_Massima Then
             Dim aperto As Form = Messaggio_Aperto()
-            errore = "Scaduto il passo «" & passo.Key & "»" & If(aperto Is Nothing, "", " con il messaggio " & Testo_Messaggio(aperto))
+            errore = "Scaduto il passo «" & passo.Key & "»" & If(aperto Is Nothing, "", " con il messaggio " & Testo_Messaggio(aperto)) & Stato()
             chiusura = True
         End If
     End Sub
