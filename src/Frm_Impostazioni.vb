@@ -76,9 +76,9 @@ Public Class Frm_Impostazioni
                 CMB_Parità.SelectedIndex = 2
             Case "M"
                 CMB_Parità.SelectedIndex = 3
-            Case "O"
-                CMB_Parità.SelectedIndex = 0
             Case "E"
+                CMB_Parità.SelectedIndex = 0
+            Case "O"
                 CMB_Parità.SelectedIndex = 1
             Case "S"
                 CMB_Parità.SelectedIndex = 4
@@ -362,9 +362,9 @@ Public Class Frm_Impostazioni
             Case 3
                 Seriale_Parità = "M"
             Case 0
-                Seriale_Parità = "O"
-            Case 1
                 Seriale_Parità = "E"
+            Case 1
+                Seriale_Parità = "O"
             Case 4
                 Seriale_Parità = "S"
         End Select

@@ -104,12 +104,12 @@ Public Class Frm_Impostazioni_Fuso
 
         ' The file number is the list index, so index 13 loads FusoOrario13.png. If loading fails,
         ' a generic image is shown instead.
-        PictureBox.Image = Image.FromFile(Application.StartupPath & "\Immagini\Mappe\FusoOrario" & Cmb_Fuso.SelectedIndex & ".png")
+        PictureBox.Image = Image.FromFile(Application.StartupPath & "/Immagini/Mappe/FusoOrario" & Cmb_Fuso.SelectedIndex & ".png")
         Exit Sub
 
 direrror:
 
-        PictureBox.Image = Image.FromFile(Application.StartupPath & "\Immagini\FusoOrario02.png")
+        PictureBox.Image = Image.FromFile(Application.StartupPath & "/Immagini/FusoOrario02.png")
 
     End Sub
 End Class

@@ -68,7 +68,7 @@ Partial Public Class Frm_Menu
                 BT_INFO_ImpostaPIN.Visible = False
                 LBL_Info_PIN.Visible = False
                 TXT_INFO_PIN.Visible = False
-            Case "QUABETRA"
+            Case "FUTURA"
                 TXT_LOG.Visible = True
                 LBL_GPRS.Visible = True
                 TXT_GPRSSMTP.Visible = True
@@ -166,7 +166,7 @@ Partial Public Class Frm_Menu
         '---------------------------------------------------------------------
         'Aggiorna accesso
         '---------------------------------------------------------------------
-        If ACCESSO = "AMMINISTRATORE" Or ACCESSO = "QUABETRA" Then
+        If ACCESSO = "AMMINISTRATORE" Or ACCESSO = "FUTURA" Then
             Menu_Strumenti_Accesso.Enabled = True
         End If
 

@@ -488,7 +488,13 @@ Partial Public Class Frm_Menu
         ' The folder path is joined to the file name directly, so PERCORSO_SFW must end with a
         ' path separator.
         If File.Exists(Path & "FormatoCoordinata.txt") Then
-            System.Diagnostics.Process.Start(Path & "FormatoCoordinata.txt")
+            ' Mono non passa un documento al programma che lo apre (Process.Start di un file non
+            ' eseguibile fallisce): su Linux il file va a xdg-open, con un percorso senza "\".
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", """" & Replace(Path, "\", "/") & "FormatoCoordinata.txt""")
+            Else
+                System.Diagnostics.Process.Start(Path & "FormatoCoordinata.txt")
+            End If
         Else
             MsgBox("Il file contenente le indicazione sui vari formati è stato cancellato. Installare nuovamente il programma o ripristinare il file.", MsgBoxStyle.Exclamation, "File non trovato")
         End If

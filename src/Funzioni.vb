@@ -20,7 +20,8 @@ Module Funzioni
     Public Function Percorso_Pulsanti() As String
 
         Dim stringa As String
-        stringa = PERCORSO_SFW & "Immagini\"
+        ' Con "/" il percorso vale sia in Windows sia in Mono, dove Image.FromFile non accetta "\".
+        stringa = Replace(PERCORSO_SFW, "\", "/") & "Immagini/"
         Return stringa
 
     End Function

@@ -86,6 +86,16 @@ Public Module Azioni
         GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pulsante.Parent, {evento})
     End Sub
 
+    ''' <summary>Raises a protected On... method of a control, as the mouse or the user would.</summary>
+    Public Sub Evento(ByVal controllo As Object, ByVal metodo As String, ByVal argomento As EventArgs)
+        controllo.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {argomento.GetType()}, Nothing).Invoke(controllo, {argomento})
+    End Sub
+
+    ''' <summary>Clicks a control that has no PerformClick, such as the player's picture buttons.</summary>
+    Public Sub Clicca(ByVal controllo As Control)
+        Evento(controllo, "OnClick", EventArgs.Empty)
+    End Sub
+
     Public Function Aggiungi_Account(ByVal utente As String, ByVal password As String, ByVal gruppo As String) As String
         Esegui_SQL("INSERT INTO accessi (Username, Psw, admin_guest) VALUES ('" & utente & "', '" & Codifica_Password(password) & "', '" & gruppo & "')")
         Return utente

@@ -20,6 +20,8 @@ Public Class Copione
     Private ReadOnly viste As New HashSet(Of Form)
     Private WithEvents orologio As New Timer With {.Interval = 20}
     Public Property Attesa_Massima As Integer = 20
+    ''' <summary>Writes each message answered to the standard output (for a child process).</summary>
+    Public Property Eco As Boolean
 
     Public Function Aspetta(ByVal descrizione As String, ByVal condizione As Func(Of Boolean)) As Copione
         passi.Add(New KeyValuePair(Of String, Func(Of Boolean))(descrizione, condizione))
@@ -32,7 +34,12 @@ Public Class Copione
         Aspetta("posta azione", Function()
                                     radice.BeginInvoke(New MethodInvoker(Sub()
                                                                              partita = True
-                                                                             azione()
+                                                                             Try
+                                                                                 azione()
+                                                                             Catch ex As Exception
+                                                                                 ' Mono keeps a BeginInvoke's exception to itself.
+                                                                                 If errore Is Nothing Then errore = "Azione: " & ex.ToString()
+                                                                             End Try
                                                                          End Sub))
                                     Return True
                                 End Function)
@@ -46,6 +53,7 @@ Public Class Copione
                                                           If finestra Is Nothing Then Return False
                                                           Dim testo As String = Testo_Messaggio(finestra)
                                                           Messaggi.Add(testo)
+                                                          If Eco Then Console.WriteLine("MESSAGGIO " & testo)
                                                           If Not testo.Contains(atteso) Then errore = "Messaggio inatteso: " & testo
                                                           finestra.DialogResult = risposta
                                                           Return True
@@ -74,6 +82,12 @@ Public Class Copione
 
     ''' <summary>Shows the root form with Application.Run, as the program starts, and runs the steps.</summary>
     Public Sub Esegui(ByVal form As Form)
+        Esegui_Senza_Verifica(form)
+        If errore IsNot Nothing Then Throw New Xunit.Sdk.XunitException(errore & vbLf & "Messaggi: " & String.Join(" | ", Messaggi))
+    End Sub
+
+    ''' <summary>Runs the steps and returns the failure, or Nothing.</summary>
+    Public Function Esegui_Senza_Verifica(ByVal form As Form) As String
         radice = form
         AddHandler Application.ThreadException, AddressOf Eccezione
         Try
@@ -92,8 +106,8 @@ Public Class Copione
                 f.Dispose()
             End If
         Next
-        If errore IsNot Nothing Then Throw New Xunit.Sdk.XunitException(errore & vbLf & "Messaggi: " & String.Join(" | ", Messaggi))
-    End Sub
+        Return errore
+    End Function
 
     ' What the main form shows, for a timeout's message.
     Private Shared Function Stato() As String
