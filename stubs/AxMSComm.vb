@@ -141,7 +141,13 @@ Namespace Global.AxMSCommLib
                 Dim fine As DateTime = Now.AddMilliseconds(100)
                 While PortOpen AndAlso InBufferCount > 0 AndAlso InBufferCount >= RThreshold AndAlso Now < fine
                     Dim prima As Integer = letture
-                    RaiseEvent OnComm(Me, EventArgs.Empty)
+                    Try
+                        RaiseEvent OnComm(Me, EventArgs.Empty)
+                    Catch ex As Exception
+                        ' As for any event handler in the message loop; an exception leaving a
+                        ' WinForms timer's Tick would stop the timer for good under Mono.
+                        Application.OnThreadException(ex)
+                    End Try
                     If letture = prima Then Exit While
                 End While
             Finally

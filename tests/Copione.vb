@@ -121,6 +121,16 @@ Public Class Copione
     End Sub
 
     Private Sub orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles orologio.Tick
+        ' An exception leaving a Tick stops a WinForms timer for good under Mono.
+        Try
+            Passo()
+        Catch ex As Exception
+            If errore Is Nothing Then errore = "Copione: " & ex.ToString()
+            chiusura = True
+        End Try
+    End Sub
+
+    Private Sub Passo()
         viste.UnionWith(Application.OpenForms.Cast(Of Form)())
         If chiusura OrElse indice >= passi.Count Then
             Chiudi_In_Cima()

@@ -74,6 +74,7 @@ Public Class Test_Dialoghi
             .Fai(Sub()
                      Assert.Equal("FUTURA", CStr(ACCESSO))
                      Assert.True(FrmMenu.TXT_LOG.Visible)
+                     FrmMenu.TabControl1.SelectedTab = FrmMenu.Tab_GPRS
                      Assert.True(FrmMenu.TXT_GPRSSMTP.Visible)
                      Assert.True(FrmMenu.BT_GPRSImposta_SMTP.Visible)
                      FrmMenu.TabControl1.SelectedTab = FrmMenu.Tab_Info

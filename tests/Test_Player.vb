@@ -71,6 +71,7 @@ Public Class Test_Player
                      FrmMenu.WebBrowser.Navigate("")
                      Premi(FrmMenu.Tool_RealTime_Mappa)
                      Assert.EndsWith("Punto.htm", FrmMenu.WebBrowser.Text)
+                     FrmMenu.TabControl1.SelectedTab = FrmMenu.Tab_Geofence
                      FrmMenu.Button1.PerformClick()
                      Assert.EndsWith("Punto_Click.htm", FrmMenu.WebBrowser.Text)
                      Assert.True(File.Exists(FrmMenu.WebBrowser.Text))
