@@ -140,7 +140,7 @@ Partial Public Class Frm_Menu
                 ' then split into hours, minutes and seconds. For example, ORE=1 and MIN=44 give
                 ' 1*256+44 = 300 s, which shows as 00/05/00.
                 AppoggioByte = AppoggioORA * 256 + AppoggioMIN
-                AppoggioORA = AppoggioByte / 60 / 60
+                AppoggioORA = AppoggioByte \ 60 \ 60
                 AppoggioDouble = Int(AppoggioByte - (3600 * AppoggioORA))
                 AppoggioDouble = AppoggioDouble / 60
                 AppoggioMIN = Int(AppoggioDouble)
@@ -159,7 +159,7 @@ Partial Public Class Frm_Menu
                 ' interval above. For example, ORE=14 and MIN=16 give 3600 s, which shows as
                 ' 01/00/00.
                 AppoggioByte = AppoggioORA * 256 + AppoggioMIN
-                AppoggioORA = AppoggioByte / 60 / 60
+                AppoggioORA = AppoggioByte \ 60 \ 60
                 AppoggioDouble = Int(AppoggioByte - (3600 * AppoggioORA))
                 AppoggioDouble = AppoggioDouble / 60
                 AppoggioMIN = Int(AppoggioDouble)

@@ -91,6 +91,21 @@ Public Module Azioni
         controllo.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {argomento.GetType()}, Nothing).Invoke(controllo, {argomento})
     End Sub
 
+    ''' <summary>Shows the tab that holds the button, as the user would, and clicks it.</summary>
+    Public Sub Clic(ByVal bottone As Button)
+        Dim contenitore As Control = bottone.Parent
+        While contenitore IsNot Nothing AndAlso Not TypeOf contenitore Is TabPage
+            contenitore = contenitore.Parent
+        End While
+        If contenitore IsNot Nothing Then CType(contenitore.Parent, TabControl).SelectedTab = CType(contenitore, TabPage)
+        Assert_Attivo(bottone)
+        bottone.PerformClick()
+    End Sub
+
+    Private Sub Assert_Attivo(ByVal bottone As Button)
+        If Not bottone.Enabled OrElse Not bottone.Visible Then Throw New InvalidOperationException("Pulsante non disponibile: " & bottone.Name)
+    End Sub
+
     ''' <summary>Clicks a control that has no PerformClick, such as the player's picture buttons.</summary>
     Public Sub Clicca(ByVal controllo As Control)
         Evento(controllo, "OnClick", EventArgs.Empty)

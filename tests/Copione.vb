@@ -17,7 +17,7 @@ Public Class Copione
     Private errore As String
     Private chiusura As Boolean
     Private radice As Form
-    Private ReadOnly viste As New HashSet(Of Form)
+    Private ReadOnly viste As New List(Of Form)
     Private WithEvents orologio As New Timer With {.Interval = 20}
     Public Property Attesa_Massima As Integer = 20
     ''' <summary>Writes each message answered to the standard output (for a child process).</summary>
@@ -99,7 +99,7 @@ Public Class Copione
             RemoveHandler Application.ThreadException, AddressOf Eccezione
         End Try
         ' Forms that finalize undisposed fail in Mono's finalizer thread, so all are disposed here.
-        viste.UnionWith(Application.OpenForms.Cast(Of Form)())
+        Annota_Finestre()
         For Each f As Form In viste
             If Not f.IsDisposed Then
                 Chiudi(f)
@@ -130,8 +130,15 @@ Public Class Copione
         End Try
     End Sub
 
+    ' The forms in the order they were first seen open: the last one still shown is on top.
+    Private Sub Annota_Finestre()
+        For Each f As Form In Application.OpenForms
+            If Not viste.Contains(f) Then viste.Add(f)
+        Next
+    End Sub
+
     Private Sub Passo()
-        viste.UnionWith(Application.OpenForms.Cast(Of Form)())
+        Annota_Finestre()
         If chiusura OrElse indice >= passi.Count Then
             Chiudi_In_Cima()
             Exit Sub
@@ -157,16 +164,17 @@ Public Class Copione
         End If
     End Sub
 
-    ' Closes the form opened last; the root goes once it is the only one left.
+    ' Closes the form on top (a message box first, else the one opened last); the root goes once
+    ' it is the only one left.
     Private Sub Chiudi_In_Cima()
-        Dim aperte As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
-        Dim cima As Form = aperte.LastOrDefault(Function(f) f IsNot radice AndAlso f.Visible)
-        If cima Is Nothing Then cima = radice
-        If cima.GetType().Name = "MessageBoxForm" Then
-            cima.DialogResult = DialogResult.Cancel
-        Else
-            Chiudi(cima)
+        Dim messaggio As Form = Messaggio_Aperto()
+        If messaggio IsNot Nothing Then
+            messaggio.DialogResult = DialogResult.Cancel
+            Exit Sub
         End If
+        Dim aperte As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
+        Dim cima As Form = viste.LastOrDefault(Function(f) f IsNot radice AndAlso aperte.Contains(f) AndAlso f.Visible)
+        Chiudi(If(cima, radice))
     End Sub
 
     ''' <summary>Closes a form without its _Closing handler, which ends the process with End.</summary>

@@ -14,8 +14,11 @@ Public Class Test_Collegamento
             .Aspetta("collegamento USB", Function() FrmMenu.StatusBar_PC.Text = "Connessione PC: Attiva/USB" AndAlso FUNZIONE_OK AndAlso FrmMenu.StatusBar_Info.Text = "")
     End Function
 
-    Public Shared Function Amministratore() As String
-        Return Aggiungi_Account("Mario", "segreto", "AMMINISTRATORE")
+    ' Links as an administrator: the settings read follows the link.
+    Public Shared Function Collega_Amministratore(ByVal copione As Copione, ByVal login As Frm_Accesso) As Copione
+        Aggiungi_Account("Mario", "segreto", "AMMINISTRATORE")
+        Return Collega(copione, login, "Mario", "segreto") _
+            .Aspetta("impostazioni lette", Function() CHIEDI_VERSIONE AndAlso FUNZIONE_OK)
     End Function
 
     <Fact>

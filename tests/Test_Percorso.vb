@@ -5,12 +5,6 @@ Imports Xunit
 ' Jobs 12, 13, 15 and 16: stored points, download, erase and real time from the tracker stand-in.
 Public Class Test_Percorso
 
-    Private Shared Function Collega_Amministratore(ByVal copione As Copione, ByVal login As Frm_Accesso) As Copione
-        Test_Collegamento.Amministratore()
-        Return Test_Collegamento.Collega(copione, login, "Mario", "segreto") _
-            .Aspetta("impostazioni lette", Function() CHIEDI_VERSIONE AndAlso FUNZIONE_OK)
-    End Function
-
     <Fact>
     Public Sub Conteggio_Download_E_Salvataggio_Svm()
         Preparazione()
@@ -19,7 +13,7 @@ Public Class Test_Percorso
         Using New Localizzatore_Su_COM1()
             Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Collega_Amministratore(copione, login) _
+            Test_Collegamento.Collega_Amministratore(copione, login) _
                 .Fai(Sub() Premi(FrmMenu.Tool_DownloadQuanti)) _
                 .Aspetta("punti contati", Function() FrmMenu.StatusBar_PuntiMemoria.Text = "Punti: 5" AndAlso FUNZIONE_OK) _
                 .Fai(Sub()
@@ -56,7 +50,7 @@ Public Class Test_Percorso
         Using New Localizzatore_Su_COM1()
             Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Collega_Amministratore(copione, login) _
+            Test_Collegamento.Collega_Amministratore(copione, login) _
                 .Fai(Sub() Premi(FrmMenu.Tool_DownloadRimuovi)) _
                 .Rispondi("Sicuro di voler eliminare tutti i punti", DialogResult.Yes) _
                 .Aspetta("sei byte scritti", Function() FrmMenu.TXT_LOG.Text.Contains("SCRIVO POS 0726,000") AndAlso FUNZIONE_OK) _
