@@ -336,7 +336,7 @@ Partial Public Class Frm_Menu
 
             ' Past the end the counter is put back, so it never goes beyond the last position
             ' reached.
-            If NUM_ATTUALE < NUM_MAX Then
+            If NUM_ATTUALE <= NUM_MAX Then
                 ' Leggo il Record successivo del file Percorso
                 STR = Leggi_File()
                 'display coordinate
@@ -460,7 +460,7 @@ Partial Public Class Frm_Menu
 
         Dim STR As String
         NUM_ATTUALE += 1
-        If NUM_ATTUALE < NUM_MAX Then
+        If NUM_ATTUALE <= NUM_MAX Then
             ' buon proseguimento
             PULSANTE = "PLAY"
             STR = Leggi_File()

@@ -972,7 +972,7 @@ Module Funzioni
                 ' verifico il segno e converto l ora 
                 If Mid(ora_totale, 1, 1) = "-" Then
 
-                    ora_ins = 24 - Hour(ora_totale)
+                    ora_ins = 24 - Hour(Mid(ora_totale, 2))
                     ora_totale = ora_ins & "." & Minute(CDate(ora)) & "." & Second(CDate(ora))
 
                 End If

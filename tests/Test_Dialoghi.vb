@@ -9,7 +9,8 @@ Public Class Test_Dialoghi
     Public Sub Fuso_Orario_Salvato_Riaperto_E_Applicato_Dopo_Mezzanotte()
         Preparazione()
         Dim svm As String = File_Programma("Fuso_Test.svm")
-        File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|23.10.00|0|1F|Coordinata", "45.4652|N|009.1925|E|28/06/09|00.20.00|10|1F|Coordinata"})
+        File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|23.10.00|0|1F|Coordinata", "45.4652|N|009.1925|E|28/06/09|00.20.00|10|1F|Coordinata",
+                                 "45.4671|N|009.1953|E|28/06/09|00.30.00|10|1F|Coordinata"})
         Dim login As New Frm_Accesso
         Dim copione As New Copione
         Accedi(copione, login, "OSPITE", "") _
@@ -35,11 +36,19 @@ Public Class Test_Dialoghi
             .Fai(Sub() FrmMenu.Menu_PercorsoIMP_SVM.PerformClick()) _
             .Aspetta("apri .svm", Function() Aperto(FrmMenu.OpenFile)) _
             .Fai(Sub() Scegli(FrmMenu.OpenFile, svm)) _
-            .Aspetta("caricato", Function() FrmMenu.LBL_Coordinate.Text = "Coordinata 1/2") _
+            .Aspetta("caricato", Function() FrmMenu.LBL_Coordinate.Text = "Coordinata 1/3") _
             .Fai(Sub() Clicca(FrmMenu.BT_Next)) _
-            .Aspetta("ora spostata di 3 ore al giorno dopo", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 02.10.00")
+            .Aspetta("ora spostata di 3 ore al giorno dopo", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 02.10.00") _
+            .Fai(Sub() Premi(FrmMenu.Tool_FusoOrario)) _
+            .Aspetta("riaperto", Function() copione.Finestra(Of Frm_Impostazioni_Fuso)() IsNot Nothing) _
+            .Fai(Sub()
+                     copione.Finestra(Of Frm_Impostazioni_Fuso)().Cmb_Fuso.SelectedIndex = 7
+                     copione.Finestra(Of Frm_Impostazioni_Fuso)().BT_OK.PerformClick()
+                 End Sub) _
+            .Fai(Sub() Clicca(FrmMenu.BT_Next)) _
+            .Aspetta("ora spostata di 5 ore indietro al giorno prima", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/6/2009 - 19.20.00")
         copione.Esegui(login)
-        Assert.Equal("15", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "Fuso"))
+        Assert.Equal("7", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "Fuso"))
         Assert.Equal("0", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "SolareLegale"))
         Assert.Equal("1", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "FusoUsa"))
     End Sub

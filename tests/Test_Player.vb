@@ -33,7 +33,7 @@ Public Class Test_Player
                      Evento(FrmMenu.BT_Play, "OnMouseLeave", EventArgs.Empty)
                      Clicca(FrmMenu.BT_Play)
                  End Sub) _
-            .Aspetta("terzo punto, fuso applicato", Function() ora("12.00.20") AndAlso etichetta("3/4")) _
+            .Aspetta("ultimo punto, fuso applicato", Function() ora("12.00.30") AndAlso etichetta("4/4")) _
             .Aspetta("fine, di nuovo al primo", Function() etichetta("1/4") AndAlso Not FrmMenu.Timer_Play.Enabled) _
             .Fai(Sub()
                      Clicca(FrmMenu.BT_Play)
@@ -48,10 +48,14 @@ Public Class Test_Player
                      Assert.Equal("Velocità: 19,44 km/h", FrmMenu.StatusPanel_Velocità.Text)
                      Clicca(FrmMenu.BT_Prev)
                      Assert.True(ora("12.00.00") AndAlso etichetta("1/4"))
-                     FrmMenu.HScrollBar_Coordinata.Value = 4
-                     Evento(FrmMenu.HScrollBar_Coordinata, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 4))
+                     For i As Integer = 1 To 4
+                         Clicca(FrmMenu.BT_Next)
+                     Next
                      Assert.True(ora("12.00.30") AndAlso etichetta("4/4"))
                      Assert.Equal("45.4689|N|009.1987|E|27/06/09|10.00.30|8|1F|Coordinata", File.ReadAllText(File_Programma("Coordinata.txt")).Trim())
+                     FrmMenu.HScrollBar_Coordinata.Value = 2
+                     Evento(FrmMenu.HScrollBar_Coordinata, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 2))
+                     Assert.True(ora("12.00.10") AndAlso etichetta("2/4"))
                      FrmMenu.BT_Chiudi.PerformClick()
                  End Sub) _
             .Rispondi("Si desidera chiudere il file percorso attualmente caricato?", DialogResult.Yes) _
