@@ -23,12 +23,12 @@ Namespace FileINI
             Dim righe As New List(Of String)
             If File.Exists(percorso) Then righe.AddRange(File.ReadAllLines(percorso))
             Dim nuova As String = chiave & "=" & valore
-            Dim inizio As Integer = Trova_Sezione(righe.ToArray(), sezione)
+            Dim inizio As Integer = Trova_Sezione(righe, sezione)
             If inizio < 0 Then
                 righe.Add("[" & sezione & "]")
                 righe.Add(nuova)
             Else
-                Dim trovata As Integer = Trova_Chiave(righe.ToArray(), inizio, chiave)
+                Dim trovata As Integer = Trova_Chiave(righe, inizio, chiave)
                 If trovata >= 0 Then
                     righe(trovata) = nuova
                 Else
@@ -45,8 +45,8 @@ Namespace FileINI
         End Sub
 
         ' Indice della riga [sezione], o -1.
-        Private Shared Function Trova_Sezione(ByVal righe As String(), ByVal sezione As String) As Integer
-            For i As Integer = 0 To righe.Length - 1
+        Private Shared Function Trova_Sezione(ByVal righe As IList(Of String), ByVal sezione As String) As Integer
+            For i As Integer = 0 To righe.Count - 1
                 Dim riga As String = righe(i).Trim()
                 If riga.StartsWith("[") AndAlso riga.EndsWith("]") AndAlso String.Equals(riga.Substring(1, riga.Length - 2).Trim(), sezione, StringComparison.OrdinalIgnoreCase) Then Return i
             Next
@@ -54,9 +54,9 @@ Namespace FileINI
         End Function
 
         ' Indice della riga chiave=valore nella sezione che inizia alla riga data, o -1.
-        Private Shared Function Trova_Chiave(ByVal righe As String(), ByVal inizio As Integer, ByVal chiave As String) As Integer
+        Private Shared Function Trova_Chiave(ByVal righe As IList(Of String), ByVal inizio As Integer, ByVal chiave As String) As Integer
             If inizio < 0 Then Return -1
-            For i As Integer = inizio + 1 To righe.Length - 1
+            For i As Integer = inizio + 1 To righe.Count - 1
                 Dim riga As String = righe(i).Trim()
                 If riga.StartsWith("[") Then Exit For
                 Dim uguale As Integer = riga.IndexOf("="c)

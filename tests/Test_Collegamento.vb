@@ -105,6 +105,29 @@ Public Class Test_Collegamento
     End Sub
 
     <Fact>
+    Public Sub Chiamata_A_Numero_Occupato()
+        Preparazione()
+        Leggi_Config_Di_Prova("1", "0")
+        Aggiungi_Numero("Auto", "+39333")
+        Scrivi_INI(PERCORSO_INI, "Numero", "Numero", "+39333")
+        Scrivi_INI(PERCORSO_INI, "Numero", "Predefinito", "1")
+        ' A modem whose called number is busy.
+        Dim modem As String = File_Programma("Modem_Occupato.sh")
+        File.WriteAllText(modem, "stdbuf -oL tr '\r' '\n' | while read -r riga; do case ""$riga"" in *ATD*) printf 'BUSY\r\n' ;; esac; done" & vbLf)
+        Using New Localizzatore_Su_COM1(comando:="sh " & modem)
+            Dim login As New Frm_Accesso
+            Dim copione As New Copione
+            Accedi(copione, login, "OSPITE", "") _
+                .Fai(Sub() Premi(FrmMenu.Tool_COM)) _
+                .Aspetta("chiamata possibile", Function() FrmMenu.Tool_Chiama.Enabled) _
+                .Fai(Sub() Premi(FrmMenu.Tool_Chiama)) _
+                .Rispondi("Il numero chiamato è attualmente occupato.", DialogResult.OK) _
+                .Aspetta("nessuna connessione", Function() Not FrmMenu.Tool_Chiama.Pushed AndAlso FrmMenu.StatusBar_PC.Text = "Connessione PC: Disattiva" AndAlso FUNZIONE_OK)
+            copione.Esegui(login)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Prove_Di_Invio_SMS_EMail_URL()
         Preparazione()
         Using New Localizzatore_Su_COM1()
