@@ -65,11 +65,11 @@ Public Module Ambiente
     End Function
 
     ''' <summary>Steps that log in on Frm_Accesso and wait for Frm_Menu.</summary>
-    Public Function Accedi(ByVal copione As Copione, ByVal login As Frm_Accesso, ByVal utente As String, ByVal password As String) As Copione
+    Public Function Accedi(ByVal copione As Copione, ByVal utente As String, ByVal password As String) As Copione
         Return copione.Fai(Sub()
-                               login.TXT_User.Text = utente
-                               login.TXT_Password.Text = password
-                               login.BT_OK.PerformClick()
+                               copione.Login.TXT_User.Text = utente
+                               copione.Login.TXT_Password.Text = password
+                               copione.Login.BT_OK.PerformClick()
                            End Sub) _
             .Aspetta("Frm_Menu aperto", Function() FrmMenu IsNot Nothing AndAlso FrmMenu.Visible)
     End Function

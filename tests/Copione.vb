@@ -1,13 +1,15 @@
+Imports System.Collections
 Imports System.ComponentModel
 Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Runs a test's steps on a WinForms timer while the program's own code sits in its modal
-''' loops (Frm_Menu.ShowDialog, MsgBox, file dialogs). A step waits for its condition; an action
-''' is posted to the message loop so that a dialog it opens does not stop the steps. At the end,
-''' or on a timeout, every open form is closed, the _Closing handlers that would end the
-''' process removed first.
+''' Runs a test's steps while the program's own code sits in its modal loops (Frm_Menu.ShowDialog,
+''' MsgBox, file dialogs): a thread timer posts each turn to the message loop, whichever loop is
+''' running (Mono's WinForms timers can stall there). A step waits for its condition; an action is
+''' posted on its own so that a dialog it opens does not stop the steps. At the end, or on a
+''' timeout, every open form is closed, the _Closing handlers that would end the process removed
+''' first, and the message loop ends.
 ''' </summary>
 Public Class Copione
     Private ReadOnly passi As New List(Of KeyValuePair(Of String, Func(Of Boolean)))
@@ -18,7 +20,12 @@ Public Class Copione
     Private chiusura As Boolean
     Private radice As Form
     Private ReadOnly viste As New List(Of Form)
-    Private WithEvents orologio As New Timer With {.Interval = 20}
+    Private posta As Control
+    ''' <summary>The program's login form, where each run starts.</summary>
+    Public Property Login As Frm_Accesso
+    Private battito As Threading.Timer
+    Private turno_in_coda As Integer
+    Private finito As Boolean
     Public Property Attesa_Massima As Integer = 20
     ''' <summary>Writes each message answered to the standard output (for a child process).</summary>
     Public Property Eco As Boolean
@@ -32,7 +39,7 @@ Public Class Copione
     Public Function Fai(ByVal azione As Action) As Copione
         Dim partita As Boolean = False
         Aspetta("posta azione", Function()
-                                    radice.BeginInvoke(New MethodInvoker(Sub()
+                                    posta.BeginInvoke(New MethodInvoker(Sub()
                                                                              partita = True
                                                                              Try
                                                                                  azione()
@@ -80,22 +87,34 @@ Public Class Copione
         Return finestra.Text & ": " & CStr(campo.GetValue(finestra))
     End Function
 
-    ''' <summary>Shows the root form with Application.Run, as the program starts, and runs the steps.</summary>
-    Public Sub Esegui(ByVal form As Form)
-        Esegui_Senza_Verifica(form)
+    ''' <summary>Starts the program at its login form and runs the steps; fails the test with what went wrong.</summary>
+    Public Sub Esegui()
+        Esegui_Senza_Verifica()
         If errore IsNot Nothing Then Throw New Xunit.Sdk.XunitException(errore & vbLf & "Messaggi: " & String.Join(" | ", Messaggi))
     End Sub
 
-    ''' <summary>Runs the steps and returns the failure, or Nothing.</summary>
-    Public Function Esegui_Senza_Verifica(ByVal form As Form) As String
-        radice = form
+    ''' <summary>Runs the program and the steps on the forms' thread; returns the failure, or Nothing.</summary>
+    Public Function Esegui_Senza_Verifica() As String
+        Filo_Delle_Finestre.Esegui(AddressOf Esegui_Qui)
+        Return errore
+    End Function
+
+    Private Sub Esegui_Qui()
+        posta = New Control
+        posta.CreateControl()
+        Login = New Frm_Accesso
+        radice = Login
         AddHandler Application.ThreadException, AddressOf Eccezione
         Try
             inizio_passo = Now
-            orologio.Start()
-            Application.Run(form)
+            battito = New Threading.Timer(AddressOf Batti, Nothing, 20, 20)
+            ' The login form is shown as Application.Run shows the start form, but the loop is not
+            ' tied to it: under Mono, a hidden main form that closes can leave the loop running.
+            Login.Show()
+            Application.Run(New ApplicationContext())
         Finally
-            orologio.Stop()
+            finito = True
+            battito.Dispose()
             RemoveHandler Application.ThreadException, AddressOf Eccezione
         End Try
         ' Forms that finalize undisposed fail in Mono's finalizer thread, so all are disposed here.
@@ -106,8 +125,8 @@ Public Class Copione
                 f.Dispose()
             End If
         Next
-        Return errore
-    End Function
+        posta.Dispose()
+    End Sub
 
     ' What the main form shows, for a timeout's message.
     Private Shared Function Stato() As String
@@ -120,8 +139,23 @@ Public Class Copione
         chiusura = True
     End Sub
 
-    Private Sub orologio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles orologio.Tick
-        ' An exception leaving a Tick stops a WinForms timer for good under Mono.
+    ' On the timer's thread: posts the next turn unless one is still waiting.
+    Private Sub Batti(ByVal stato As Object)
+        If Threading.Interlocked.CompareExchange(turno_in_coda, 1, 0) <> 0 Then Exit Sub
+        ' The turn must not carry this thread's context (and culture) to the form's thread.
+        Dim flusso As Threading.AsyncFlowControl = Threading.ExecutionContext.SuppressFlow()
+        Try
+            posta.BeginInvoke(New MethodInvoker(AddressOf Turno))
+        Catch ex As Exception
+            turno_in_coda = 0
+        Finally
+            flusso.Undo()
+        End Try
+    End Sub
+
+    Private Sub Turno()
+        turno_in_coda = 0
+        If finito Then Exit Sub
         Try
             Passo()
         Catch ex As Exception
@@ -164,17 +198,19 @@ Public Class Copione
         End If
     End Sub
 
-    ' Closes the form on top (a message box first, else the one opened last); the root goes once
-    ' it is the only one left.
+    ' Closes the form on top (a message box first, else the one opened last); once only the
+    ' login form is left, the message loop ends.
     Private Sub Chiudi_In_Cima()
         Dim messaggio As Form = Messaggio_Aperto()
-        If messaggio IsNot Nothing Then
-            messaggio.DialogResult = DialogResult.Cancel
-            Exit Sub
-        End If
         Dim aperte As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
         Dim cima As Form = viste.LastOrDefault(Function(f) f IsNot radice AndAlso aperte.Contains(f) AndAlso f.Visible)
-        Chiudi(If(cima, radice))
+        If messaggio IsNot Nothing Then
+            messaggio.DialogResult = DialogResult.Cancel
+        ElseIf cima IsNot Nothing Then
+            Chiudi(cima)
+        Else
+            Application.ExitThread()
+        End If
     End Sub
 
     ''' <summary>Closes a form without its _Closing handler, which ends the process with End.</summary>
@@ -188,3 +224,38 @@ Public Class Copione
         f.Close()
     End Sub
 End Class
+
+''' <summary>
+''' Mono's WinForms keeps a message queue per thread but wakes only the thread it started on, and
+''' xunit may run each test on another thread: every test's forms run on this one thread.
+''' </summary>
+Friend Module Filo_Delle_Finestre
+    Private ReadOnly lavori As New Concurrent.BlockingCollection(Of Action)
+    Private filo As Threading.Thread
+
+    Public Sub Esegui(ByVal lavoro As Action)
+        If filo Is Nothing Then
+            filo = New Threading.Thread(Sub()
+                                            For Each prossimo As Action In lavori.GetConsumingEnumerable()
+                                                prossimo()
+                                            Next
+                                        End Sub) With {.IsBackground = True}
+            filo.SetApartmentState(Threading.ApartmentState.STA)
+            filo.Start()
+        End If
+        Dim eccezione As Exception = Nothing
+        Using fatto As New Threading.ManualResetEventSlim
+            lavori.Add(Sub()
+                           Try
+                               lavoro()
+                           Catch ex As Exception
+                               eccezione = ex
+                           Finally
+                               fatto.Set()
+                           End Try
+                       End Sub)
+            fatto.Wait()
+        End Using
+        If eccezione IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(eccezione).Throw()
+    End Sub
+End Module

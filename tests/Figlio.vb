@@ -10,24 +10,23 @@ Public Module Figlio
 
     Public Function Main(ByVal argomenti As String()) As Integer
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione With {.Eco = True}
         Select Case argomenti(0)
             Case "accesso_esci"
-                copione.Fai(Sub() login.BT_Esci.PerformClick())
+                copione.Fai(Sub() copione.Login.BT_Esci.PerformClick())
             Case "menu_esci"
-                Accedi(copione, login, "OSPITE", "") _
+                Accedi(copione, "OSPITE", "") _
                     .Fai(Sub() FrmMenu.Menu_File_Esci.PerformClick()) _
                     .Rispondi("Sicuro di volere chiudere il software?", DialogResult.No) _
                     .Fai(Sub() FrmMenu.Menu_File_Esci.PerformClick()) _
                     .Rispondi("Sicuro di volere chiudere il software?", DialogResult.Yes)
             Case "barra_esci"
-                Accedi(copione, login, "OSPITE", "") _
+                Accedi(copione, "OSPITE", "") _
                     .Fai(Sub() Premi(FrmMenu.Tool_Esci))
         End Select
         copione.Aspetta("fine del processo", Function() False)
         copione.Attesa_Massima = 10
-        Console.WriteLine("ANCORA APERTO " & copione.Esegui_Senza_Verifica(login))
+        Console.WriteLine("ANCORA APERTO " & copione.Esegui_Senza_Verifica())
         Return 1
     End Function
 

@@ -7,10 +7,9 @@ Public Class Test_Accesso
     <Fact>
     Public Sub Ospite_Senza_Password_Apre_Il_Menu()
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "")
-        copione.Esegui(login)
+        Accedi(copione, "OSPITE", "")
+        copione.Esegui()
         Assert.Equal("OSPITE", CStr(ACCESSO))
     End Sub
 
@@ -18,11 +17,10 @@ Public Class Test_Accesso
     Public Sub Account_Della_Tabella_Accessi_Entra_Col_Suo_Gruppo()
         Preparazione()
         Aggiungi_Account("Mario", "segreto", "AMMINISTRATORE")
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "Mario", "segreto") _
+        Accedi(copione, "Mario", "segreto") _
             .Aspetta("menu account attivo", Function() FrmMenu.Menu_Strumenti_Accesso.Enabled)
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Equal("AMMINISTRATORE", CStr(ACCESSO))
     End Sub
 
@@ -30,21 +28,20 @@ Public Class Test_Accesso
     Public Sub Dati_Errati_Danno_Il_Messaggio_E_Nessun_Menu()
         Preparazione()
         Aggiungi_Account("Mario", "segreto", "AMMINISTRATORE")
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
         copione.Fai(Sub()
-                        login.TXT_User.Text = "Mario"
-                        login.TXT_Password.Text = "sbagliata"
-                        login.BT_OK.PerformClick()
+                        copione.Login.TXT_User.Text = "Mario"
+                        copione.Login.TXT_Password.Text = "sbagliata"
+                        copione.Login.BT_OK.PerformClick()
                     End Sub) _
             .Rispondi("I dati di accesso inseriti non sono validi", DialogResult.OK) _
             .Fai(Sub()
-                     login.TXT_User.Text = "OSPITE"
-                     login.TXT_Password.Text = "x"
-                     login.BT_OK.PerformClick()
+                     copione.Login.TXT_User.Text = "OSPITE"
+                     copione.Login.TXT_Password.Text = "x"
+                     copione.Login.BT_OK.PerformClick()
                  End Sub) _
             .Rispondi("I dati di accesso inseriti non sono validi", DialogResult.OK)
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Null(FrmMenu)
         Assert.Equal("ERRORE", CStr(ACCESSO))
     End Sub
@@ -53,13 +50,12 @@ Public Class Test_Accesso
     Private Shared Function Account(ByVal passi As Action(Of Copione, Func(Of Frm_Accesso_SET))) As Copione
         Preparazione()
         Aggiungi_Account("Mario", "segreto", "AMMINISTRATORE")
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "Mario", "segreto") _
+        Accedi(copione, "Mario", "segreto") _
             .Fai(Sub() FrmMenu.Menu_Strumenti_Accesso.PerformClick()) _
             .Aspetta("Frm_Accesso_SET", Function() copione.Finestra(Of Frm_Accesso_SET)() IsNot Nothing)
         passi(copione, Function() copione.Finestra(Of Frm_Accesso_SET)())
-        copione.Esegui(login)
+        copione.Esegui()
         Return copione
     End Function
 

@@ -11,9 +11,8 @@ Public Class Test_Dialoghi
         Dim svm As String = File_Programma("Fuso_Test.svm")
         File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|23.10.00|0|1F|Coordinata", "45.4652|N|009.1925|E|28/06/09|00.20.00|10|1F|Coordinata",
                                  "45.4671|N|009.1953|E|28/06/09|00.30.00|10|1F|Coordinata"})
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub() FrmMenu.Menu_Strumenti_Fuso.PerformClick()) _
             .Aspetta("Frm_Impostazioni_Fuso", Function() copione.Finestra(Of Frm_Impostazioni_Fuso)() IsNot Nothing) _
             .Fai(Sub()
@@ -47,7 +46,7 @@ Public Class Test_Dialoghi
                  End Sub) _
             .Fai(Sub() Clicca(FrmMenu.BT_Next)) _
             .Aspetta("ora spostata di 5 ore indietro al giorno prima", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/6/2009 - 19.20.00")
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Equal("7", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "Fuso"))
         Assert.Equal("0", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "SolareLegale"))
         Assert.Equal("1", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "FusoUsa"))
@@ -56,9 +55,8 @@ Public Class Test_Dialoghi
     <Fact>
     Public Sub Informazioni_Sul_Programma()
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub() Premi(FrmMenu.Tool_Help)) _
             .Aspetta("Frm_About", Function() copione.Finestra(Of Frm_About)() IsNot Nothing) _
             .Fai(Sub()
@@ -71,15 +69,14 @@ Public Class Test_Dialoghi
                      about.Bt_Esci.PerformClick()
                  End Sub) _
             .Aspetta("chiuso", Function() copione.Finestra(Of Frm_About)() Is Nothing AndAlso FrmMenu.Enabled)
-        copione.Esegui(login)
+        copione.Esegui()
     End Sub
 
     <Fact>
     Public Sub Account_Del_Produttore_Vede_Log_SMTP_PIN_E_Account()
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "ADMIN_USER_PLACEHOLDER", "ADMIN_PASSWORD_PLACEHOLDER") _
+        Accedi(copione, "ADMIN_USER_PLACEHOLDER", "ADMIN_PASSWORD_PLACEHOLDER") _
             .Fai(Sub()
                      Assert.Equal("FUTURA", CStr(ACCESSO))
                      Assert.True(FrmMenu.TXT_LOG.Visible)
@@ -90,16 +87,15 @@ Public Class Test_Dialoghi
                      Assert.True(FrmMenu.TXT_INFO_PIN.Visible)
                      Assert.True(FrmMenu.Menu_Strumenti_Accesso.Enabled)
                  End Sub)
-        copione.Esegui(login)
+        copione.Esegui()
     End Sub
 
     <Fact>
     Public Sub Parita_Scelta_E_Quella_Salvata_E_Mostrata()
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
         Dim finestra As Func(Of Frm_Impostazioni) = Function() copione.Finestra(Of Frm_Impostazioni)()
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub() FrmMenu.Menu_Strumenti_PortaSeriale.PerformClick()) _
             .Aspetta("Frm_Impostazioni", Function() finestra() IsNot Nothing) _
             .Fai(Sub()
@@ -115,7 +111,7 @@ Public Class Test_Dialoghi
                      finestra().BT_OK.PerformClick()
                  End Sub) _
             .Aspetta("dispari", Function() FrmMenu.StatusBar_COM.Text = "COM1 chiusa (38400,8,O,1)")
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Equal("O", Leggi_INI(File_Programma("Impostazioni.ini"), "Seriale", "Parità"))
     End Sub
 

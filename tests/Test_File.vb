@@ -17,9 +17,8 @@ Public Class Test_File
             Scrivi_INI(valido, "IMPOSTAZIONI", voce(0), voce(1))
         Next
         Scrivi_INI(senza_imei, "IMPOSTAZIONI", "Localizzatore_Nome", "Altro")
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub() Premi(FrmMenu.Tool_Importa_InfoLOC)) _
             .Aspetta("apri .ini", Function() Aperto(FrmMenu.OpenFile)) _
             .Fai(Sub() Scegli(FrmMenu.OpenFile, senza_imei)) _
@@ -28,7 +27,7 @@ Public Class Test_File
             .Aspetta("apri .ini", Function() Aperto(FrmMenu.OpenFile)) _
             .Fai(Sub() Scegli(FrmMenu.OpenFile, valido)) _
             .Aspetta("schede riempite", Function() FrmMenu.TXT_INFO_IMEI.Text = "356938035643809")
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Equal("Furgone", FrmMenu.TXT_INFO_Nome.Text)
         Assert.Equal("Fw: 6", FrmMenu.StatusBar_Versione.Text)
         Assert.Equal("ibox.tim.it", FrmMenu.TXT_GPRSAPN.Text)
@@ -49,9 +48,8 @@ Public Class Test_File
         For Each nome As String In esportati
             File.Delete(nome)
         Next
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub() FrmMenu.Menu_PercorsoEXP_Impostazioni.PerformClick()) _
             .Rispondi("Nessun file impostazioni disponibile.", DialogResult.OK) _
             .Fai(Sub() FrmMenu.Menu_PercorsoEXP_GPRMC.PerformClick()) _
@@ -74,7 +72,7 @@ Public Class Test_File
             .Aspetta("salva .svm", Function() Aperto(FrmMenu.SaveFile)) _
             .Fai(Sub() Scegli(FrmMenu.SaveFile, esportati(2))) _
             .Aspetta("svm esportato", Function() File.Exists(esportati(2)))
-        copione.Esegui(login)
+        copione.Esegui()
         Assert.Equal(File.ReadAllText(File_Programma("GPRMC.nme")), File.ReadAllText(esportati(0)))
         Assert.Equal(File.ReadAllText(File_Programma("Localizzatore.ini")), File.ReadAllText(esportati(1)))
         Assert.Equal(File.ReadAllText(File_Programma("Polyline.txt")), File.ReadAllText(esportati(2)))
@@ -94,10 +92,9 @@ Public Class Test_File
             Environment.SetEnvironmentVariable(variabile, Cartella)
         Next
         File.Delete(aperto)
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
         Dim clic As Action = Sub() Evento(FrmMenu.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(FrmMenu.LinkLabel1.Links(0)))
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(clic) _
             .Aspetta("file aperto", Function() File.Exists(aperto) AndAlso File.ReadAllText(aperto).Trim() = esempi) _
             .Fai(Sub()
@@ -107,7 +104,7 @@ Public Class Test_File
                  End Sub) _
             .Rispondi("Il file contenente le indicazione sui vari formati è stato cancellato.", DialogResult.OK)
         Try
-            copione.Esegui(login)
+            copione.Esegui()
         Finally
             If File.Exists(esempi & ".tolto") Then File.Move(esempi & ".tolto", esempi)
         End Try

@@ -11,11 +11,10 @@ Public Class Test_Impostazioni
         Preparazione()
         If prima IsNot Nothing Then prima()
         Using New Localizzatore_Su_COM1(firmware)
-            Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Test_Collegamento.Collega_Amministratore(copione, login)
+            Test_Collegamento.Collega_Amministratore(copione)
             passi(copione)
-            copione.Esegui(login)
+            copione.Esegui()
         End Using
     End Sub
 

@@ -11,9 +11,8 @@ Public Class Test_Percorso
         Dim svm As String = File_Programma("Percorso_Test.svm")
         File.Delete(svm)
         Using New Localizzatore_Su_COM1()
-            Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Test_Collegamento.Collega_Amministratore(copione, login) _
+            Test_Collegamento.Collega_Amministratore(copione) _
                 .Fai(Sub() Premi(FrmMenu.Tool_DownloadQuanti)) _
                 .Aspetta("punti contati", Function() FrmMenu.StatusBar_PuntiMemoria.Text = "Punti: 5" AndAlso FUNZIONE_OK) _
                 .Fai(Sub()
@@ -24,7 +23,7 @@ Public Class Test_Percorso
                 .Aspetta("salva .svm", Function() Aperto(FrmMenu.SaveFile)) _
                 .Fai(Sub() Scegli(FrmMenu.SaveFile, svm)) _
                 .Aspetta("salvato", Function() File.Exists(svm))
-            copione.Esegui(login)
+            copione.Esegui()
         End Using
         Dim scaricati As String() = File.ReadAllLines(File_Programma("Download.txt"))
         Assert.Equal(5, scaricati.Length)
@@ -48,9 +47,8 @@ Public Class Test_Percorso
     Public Sub Cancellazione_Dei_Punti_Poi_Nessun_Punto()
         Preparazione()
         Using New Localizzatore_Su_COM1()
-            Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Test_Collegamento.Collega_Amministratore(copione, login) _
+            Test_Collegamento.Collega_Amministratore(copione) _
                 .Fai(Sub() Premi(FrmMenu.Tool_DownloadRimuovi)) _
                 .Rispondi("Sicuro di voler eliminare tutti i punti", DialogResult.Yes) _
                 .Aspetta("sei byte scritti", Function() FrmMenu.TXT_LOG.Text.Contains("SCRIVO POS 0726,000") AndAlso FUNZIONE_OK) _
@@ -58,7 +56,7 @@ Public Class Test_Percorso
                 .Aspetta("nessun punto", Function() FrmMenu.StatusBar_PuntiMemoria.Text = "Punti: 0" AndAlso FUNZIONE_OK) _
                 .Fai(Sub() Premi(FrmMenu.Tool_Download)) _
                 .Rispondi("Nessun punto memorizzato.", DialogResult.OK)
-            copione.Esegui(login)
+            copione.Esegui()
         End Using
     End Sub
 
@@ -66,9 +64,8 @@ Public Class Test_Percorso
     Public Sub Tempo_Reale_Con_Fuso_Orario()
         Preparazione()
         Using New Localizzatore_Su_COM1()
-            Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Test_Collegamento.Collega(copione, login, "OSPITE", "") _
+            Test_Collegamento.Collega(copione, "OSPITE", "") _
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("attivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT ATTIVATO") AndAlso FrmMenu.Tool_RealTime.Pushed) _
                 .Aspetta("punto 2", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/06/09 - 18.34.28") _
@@ -76,7 +73,7 @@ Public Class Test_Percorso
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("disattivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT DISATTIVATO") AndAlso Not FrmMenu.Tool_RealTime.Pushed)
             copione.Attesa_Massima = 15
-            copione.Esegui(login)
+            copione.Esegui()
             Assert.StartsWith("Latitudine: 4528.2720/N", FrmMenu.StatusPanel_Latitudine.Text)
         End Using
     End Sub

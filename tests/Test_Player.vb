@@ -13,9 +13,8 @@ Public Class Test_Player
                                  "45.4671|N|009.1953|E|27/06/09|10.00.20|12|1F|Coordinata", "45.4689|N|009.1987|E|27/06/09|10.00.30|8|1F|Coordinata"})
         Dim ora As Func(Of String, Boolean) = Function(testo) FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/06/09 - " & testo
         Dim etichetta As Func(Of String, Boolean) = Function(testo) FrmMenu.LBL_Coordinate.Text = "Coordinata " & testo
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub()
                      FrmMenu.TabControl1.SelectedTab = FrmMenu.Tab_Percorso
                      FrmMenu.BT_Sfoglia.PerformClick()
@@ -60,15 +59,14 @@ Public Class Test_Player
                  End Sub) _
             .Rispondi("Si desidera chiudere il file percorso attualmente caricato?", DialogResult.Yes) _
             .Aspetta("chiuso", Function() etichetta("0/0") AndAlso FrmMenu.TXT_Percorso.Text = "" AndAlso Not FrmMenu.BT_Chiudi.Enabled AndAlso PERCORSO_FILE_PLAYER = "")
-        copione.Esegui(login)
+        copione.Esegui()
     End Sub
 
     <Fact>
     Public Sub Mappa_Carica_Punto_E_Punto_Click()
         Preparazione()
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(Sub()
                      Assert.EndsWith("Punto.htm", FrmMenu.WebBrowser.Text)
                      Assert.Contains("Coordinata.txt", File.ReadAllText(FrmMenu.WebBrowser.Text))
@@ -80,7 +78,7 @@ Public Class Test_Player
                      Assert.EndsWith("Punto_Click.htm", FrmMenu.WebBrowser.Text)
                      Assert.True(File.Exists(FrmMenu.WebBrowser.Text))
                  End Sub)
-        copione.Esegui(login)
+        copione.Esegui()
     End Sub
 
 End Class

@@ -6,13 +6,12 @@ Public Class Test_Rubrica
 
     ' Logs in as guest, opens a dialog from Frm_Menu and runs the steps given.
     Private Shared Function Dialogo(Of T As Form)(ByVal apri As Action, ByVal passi As Action(Of Copione, Func(Of T))) As Copione
-        Dim login As New Frm_Accesso
         Dim copione As New Copione
-        Accedi(copione, login, "OSPITE", "") _
+        Accedi(copione, "OSPITE", "") _
             .Fai(apri) _
             .Aspetta(GetType(T).Name, Function() copione.Finestra(Of T)() IsNot Nothing)
         passi(copione, Function() copione.Finestra(Of T)())
-        copione.Esegui(login)
+        copione.Esegui()
         Return copione
     End Function
 

@@ -25,13 +25,12 @@ Public Class Test_Uscita
     Public Sub Esci_Con_Collegamento_Attivo_Avvisa()
         Preparazione()
         Using New Localizzatore_Su_COM1()
-            Dim login As New Frm_Accesso
             Dim copione As New Copione
-            Test_Collegamento.Collega(copione, login, "OSPITE", "") _
+            Test_Collegamento.Collega(copione, "OSPITE", "") _
                 .Fai(Sub() FrmMenu.Menu_File_Esci.PerformClick()) _
                 .Rispondi("E' attualmente attiva una connessione tra Localizzatore e PC", DialogResult.No) _
                 .Aspetta("ancora aperto", Function() FrmMenu.Visible)
-            copione.Esegui(login)
+            copione.Esegui()
         End Using
     End Sub
 
