@@ -69,6 +69,7 @@ Public Class Test_Percorso
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("attivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT ATTIVATO") AndAlso FrmMenu.Tool_RealTime.Pushed) _
                 .Aspetta("punto 2", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/06/09 - 18.34.28") _
+                .Fai(Sub() Assert.Matches("^45\.46\d\d\|N\|009\.\d{4}\|E\|27/06/09\|18\.3\d\.\d\d\|Coordinata", File.ReadAllText(File_Programma("Coordinata.txt")))) _
                 .Aspetta("dopo mezzanotte", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 01.59.30") _
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("disattivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT DISATTIVATO") AndAlso Not FrmMenu.Tool_RealTime.Pushed)
