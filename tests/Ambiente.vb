@@ -111,6 +111,13 @@ Public Module Azioni
         Evento(controllo, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Selects the rows of a list whose second column holds the text given.</summary>
+    Public Sub Seleziona(ByVal lista As ListView, ByVal testo As String)
+        For Each riga As ListViewItem In lista.Items
+            riga.Selected = (riga.SubItems(1).Text = testo)
+        Next
+    End Sub
+
     Public Function Aggiungi_Account(ByVal utente As String, ByVal password As String, ByVal gruppo As String) As String
         Esegui_SQL("INSERT INTO accessi (Username, Psw, admin_guest) VALUES ('" & utente & "', '" & Codifica_Password(password) & "', '" & gruppo & "')")
         Return utente

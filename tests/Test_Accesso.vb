@@ -90,13 +90,13 @@ Public Class Test_Accesso
                     copione.Fai(Sub()
                                     Aggiungi_Account("Luigi", "abcd", "OSPITE")
                                     finestra().BT_Aggiorna.PerformClick()
-                                    Seleziona(finestra(), "Mario")
+                                    Seleziona(finestra().List_Accesso, "Mario")
                                     finestra().Elimina.PerformClick()
                                 End Sub) _
                         .Rispondi("Procedere all'eliminazione dell'utente selezionato?", DialogResult.Yes) _
                         .Rispondi("Impossibile eliminare l'unico utente AMMINISTRATORE", DialogResult.OK) _
                         .Fai(Sub()
-                                 Seleziona(finestra(), "Luigi")
+                                 Seleziona(finestra().List_Accesso, "Luigi")
                                  finestra().Elimina.PerformClick()
                              End Sub) _
                         .Rispondi("Procedere all'eliminazione dell'utente selezionato?", DialogResult.Yes) _
@@ -104,12 +104,6 @@ Public Class Test_Accesso
                 End Sub)
         Assert.Equal(0, Conta_Righe("SELECT * FROM accessi WHERE Username='Luigi'"))
         Assert.Equal(1, Conta_Righe("SELECT * FROM accessi WHERE Username='Mario'"))
-    End Sub
-
-    Private Shared Sub Seleziona(ByVal finestra As Frm_Accesso_SET, ByVal utente As String)
-        For Each riga As ListViewItem In finestra.List_Accesso.Items
-            riga.Selected = (riga.SubItems(1).Text = utente)
-        Next
     End Sub
 
 End Class

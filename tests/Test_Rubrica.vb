@@ -23,12 +23,6 @@ Public Class Test_Rubrica
         Next
     End Sub
 
-    Private Shared Sub Seleziona(ByVal lista As ListView, ByVal numero As String)
-        For Each riga As ListViewItem In lista.Items
-            riga.Selected = (riga.SubItems(1).Text = numero)
-        Next
-    End Sub
-
     <Fact>
     Public Sub Inserimento_Con_Tastierino_E_Controlli()
         Preparazione()
