@@ -163,7 +163,7 @@ Module Localizzatore
     ' Absolute download record: number, "-", number again, then the ten fields joined by "A".
     Private Function Record(ByVal numero As Integer, ByVal fix As String()) As String
         Dim lat As Double = Numero_Decimale(fix(2)), lon As Double = Numero_Decimale(fix(3))
-        Dim campi As String() = {fix(0), Cifre(lat, 2), If(lat >= 0, "0", "1"), Cifre(lon, 3), If(lon >= 0, "0", "1"),
+        Dim campi As String() = {fix(0), Cifre(fix(2), 2), If(lat >= 0, "0", "1"), Cifre(fix(3), 3), If(lon >= 0, "0", "1"),
                                  fix(5), fix(1).Substring(4, 2) & fix(1).Substring(2, 2) & fix(1).Substring(0, 2), "1F", fix(4), "8F"}
         Return numero.ToString("00000") & "-:" & numero.ToString("00000") & ":" & String.Join("A", campi)
     End Function
@@ -180,8 +180,8 @@ Module Localizzatore
         Return gradi.ToString(New String("0"c, cifre_gradi)) & minuti.ToString("00.0000", CultureInfo.InvariantCulture)
     End Function
 
-    Private Function Cifre(ByVal valore As Double, ByVal cifre_gradi As Integer) As String
-        Return Gradi_Minuti(valore.ToString(CultureInfo.InvariantCulture), cifre_gradi).Replace(".", "")
+    Private Function Cifre(ByVal testo As String, ByVal cifre_gradi As Integer) As String
+        Return Gradi_Minuti(testo, cifre_gradi).Replace(".", "")
     End Function
 
     Private Sub Invia_NMEA(ByVal fix As String())
