@@ -84,7 +84,7 @@ Partial Public Class Frm_Accesso
         'TXT_Password
         '
         Me.TXT_Password.Location = New System.Drawing.Point(80, 112)
-        Me.TXT_Password.MaxLength = 20
+        Me.TXT_Password.MaxLength = 26
         Me.TXT_Password.Name = "TXT_Password"
         Me.TXT_Password.PasswordChar = Global.Microsoft.VisualBasic.ChrW(8226)
         Me.TXT_Password.Size = New System.Drawing.Size(104, 20)
@@ -112,7 +112,7 @@ Partial Public Class Frm_Accesso
         'TXT_User
         '
         Me.TXT_User.Location = New System.Drawing.Point(80, 88)
-        Me.TXT_User.MaxLength = 20
+        Me.TXT_User.MaxLength = 26
         Me.TXT_User.Name = "TXT_User"
         Me.TXT_User.Size = New System.Drawing.Size(104, 20)
         Me.TXT_User.TabIndex = 1

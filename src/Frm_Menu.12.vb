@@ -349,9 +349,7 @@ Partial Public Class Frm_Menu
             End If
         Next
 
-        ' FileMode.Open requires PERCORSO_FILE_COORDINATA to exist already, or the constructor
-        ' throws.
-        Dim f_coo As New System.IO.FileStream(PERCORSO_FILE_COORDINATA, System.IO.FileMode.Open, System.IO.FileAccess.Write)
+        Dim f_coo As New System.IO.FileStream(PERCORSO_FILE_COORDINATA, System.IO.FileMode.Create, System.IO.FileAccess.Write)
         Dim writer As New System.IO.StreamWriter(f_coo)
 
         writer.Write(tmp_lat & "|" & NS & "|" & tmp_lng & "|" & EW & "|" & data & "|" & ora & "|" & "Coordinata")

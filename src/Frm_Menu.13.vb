@@ -91,7 +91,7 @@ Partial Public Class Frm_Menu
                         StatusPanel_FIX.Text = "Segnale: NO FIX"
                     Else
                         StatusPanel_FIX.Text = "Segnale: FIX"
-                        Scrivi_File_Coordinata(stringhe(3), stringhe(5), Mid(data_corretta, 1, 2) & "/" & Mid(data_corretta, 4, 2) & "/" & Mid(data_corretta, 7, 2), Mid(ora_corretta, 1, 2) & "." & Mid(ora_corretta, 4, 2) & "." & Mid(ora_corretta, 7, 2), stringhe(4), stringhe(6))
+                        Scrivi_File_Coordinata(stringhe(3), stringhe(5), Format(CDate(data_corretta), "dd/MM/yy"), Mid(ora_corretta, 1, 2) & "." & Mid(ora_corretta, 4, 2) & "." & Mid(ora_corretta, 7, 2), stringhe(4), stringhe(6))
                     End If
                     ' A stream of RMC lines means real time is running, so the map real-time
                     ' button is disabled, as in Case R.

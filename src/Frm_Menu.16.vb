@@ -116,7 +116,10 @@ Partial Public Class Frm_Menu
                 Case ("internet.wind")                  'WIND
                     CMB_GPRSGestore.SelectedIndex = 2
                 Case Else                               'ALTRO
+                    ' Choosing index 3 clears the APN box, so the APN that was read is put back.
+                    AppoggioElemento = TXT_GPRSAPN.Text
                     CMB_GPRSGestore.SelectedIndex = 3
+                    TXT_GPRSAPN.Text = AppoggioElemento
             End Select
 
             TXT_GPRSUsername.Text = (Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "GPRS_USER"))
@@ -260,12 +263,11 @@ Partial Public Class Frm_Menu
 
             CMB_Geofence.SelectedIndex = (Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Geofence_ON/OFF"))                                  'bene
 
-            ' For index 1, the geofence route uses "M", while the stop, autoreport and ring routes
-            ' use "E".
+            ' For index 1, the geofence route uses "E", as the stop, autoreport and ring routes do.
             Select Case Chr(CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Geofence_Route")))                                       'bene
                 Case ("S"c)              'SMS
                     CMB_DestinatariGeofence.SelectedIndex = 0
-                Case ("M"c)              'E-MAIL
+                Case ("E"c)              'E-MAIL
                     CMB_DestinatariGeofence.SelectedIndex = 1
                 Case ("U"c)              'GPRS
                     CMB_DestinatariGeofence.SelectedIndex = 2

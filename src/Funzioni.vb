@@ -933,10 +933,13 @@ Module Funzioni
         Dim data_tem, ora_temp As String, ora_ordinata As String
         Dim divisione As Integer, data_temp As Date
 
+        ' fuso orario non utilizzato: data e ora restano come sono 
+        If Fuso_Utilizza = 0 Then Exit Function
+
         'solare legale convenevole a +12, togliamo 12 e sommiamo un ora !!! 
         data_finale = data
 
-        If (CDbl(Fuso_Orario) >= 13) Then
+        If (CDbl(Fuso_Orario) >= 12) Then
 
             If Int(Fuso_Solare) = 1 Then
 

@@ -91,6 +91,14 @@ Public Module Azioni
         controllo.GetType().GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {argomento.GetType()}, Nothing).Invoke(controllo, {argomento})
     End Sub
 
+    ''' <summary>Types the text into the box a key at a time (WM_CHAR), so that its MaxLength applies.</summary>
+    Public Sub Digita(ByVal casella As TextBox, ByVal testo As String)
+        Dim procedura As Reflection.MethodInfo = GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each carattere As Char In testo
+            procedura.Invoke(casella, {Message.Create(casella.Handle, &H102, New IntPtr(AscW(carattere)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Shows the tab that holds the button, as the user would, and clicks it.</summary>
     Public Sub Clic(ByVal bottone As Button)
         Dim contenitore As Control = bottone.Parent

@@ -10,7 +10,7 @@ Public Class Test_Dialoghi
         Preparazione()
         Dim svm As String = File_Programma("Fuso_Test.svm")
         File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|23.10.00|0|1F|Coordinata", "45.4652|N|009.1925|E|28/06/09|00.20.00|10|1F|Coordinata",
-                                 "45.4671|N|009.1953|E|28/06/09|00.30.00|10|1F|Coordinata"})
+                                 "45.4671|N|009.1953|E|28/06/09|00.30.00|10|1F|Coordinata", "45.4689|N|009.1987|E|28/06/09|23.40.00|8|1F|Coordinata"})
         Dim copione As New Copione
         Accedi(copione, "OSPITE", "") _
             .Fai(Sub() FrmMenu.Menu_Strumenti_Fuso.PerformClick()) _
@@ -35,21 +35,33 @@ Public Class Test_Dialoghi
             .Fai(Sub() FrmMenu.Menu_PercorsoIMP_SVM.PerformClick()) _
             .Aspetta("apri .svm", Function() Aperto(FrmMenu.OpenFile)) _
             .Fai(Sub() Scegli(FrmMenu.OpenFile, svm)) _
-            .Aspetta("caricato", Function() FrmMenu.LBL_Coordinate.Text = "Coordinata 1/3") _
+            .Aspetta("caricato", Function() FrmMenu.LBL_Coordinate.Text = "Coordinata 1/4") _
             .Fai(Sub() Clicca(FrmMenu.BT_Next)) _
-            .Aspetta("ora spostata di 3 ore al giorno dopo", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 02.10.00") _
-            .Fai(Sub() Premi(FrmMenu.Tool_FusoOrario)) _
-            .Aspetta("riaperto", Function() copione.Finestra(Of Frm_Impostazioni_Fuso)() IsNot Nothing) _
-            .Fai(Sub()
-                     copione.Finestra(Of Frm_Impostazioni_Fuso)().Cmb_Fuso.SelectedIndex = 7
-                     copione.Finestra(Of Frm_Impostazioni_Fuso)().BT_OK.PerformClick()
-                 End Sub) _
-            .Fai(Sub() Clicca(FrmMenu.BT_Next)) _
+            .Aspetta("ora spostata di 3 ore al giorno dopo", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 02.10.00")
+        ' Reopens the time zone, changes it, saves it and shows the next point.
+        Dim imposta As Func(Of Action(Of Frm_Impostazioni_Fuso), Copione) =
+            Function(scelta)
+                Return copione.Fai(Sub() Premi(FrmMenu.Tool_FusoOrario)) _
+                    .Aspetta("riaperto", Function() copione.Finestra(Of Frm_Impostazioni_Fuso)() IsNot Nothing) _
+                    .Fai(Sub()
+                             scelta(copione.Finestra(Of Frm_Impostazioni_Fuso)())
+                             copione.Finestra(Of Frm_Impostazioni_Fuso)().BT_OK.PerformClick()
+                         End Sub) _
+                    .Fai(Sub() Clicca(FrmMenu.BT_Next))
+            End Function
+        imposta(Sub(fuso) fuso.Cmb_Fuso.SelectedIndex = 7) _
             .Aspetta("ora spostata di 5 ore indietro al giorno prima", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/6/2009 - 19.20.00")
+        imposta(Sub(fuso)
+                    fuso.Cmb_Fuso.SelectedIndex = 12
+                    fuso.Chk_Solare.Checked = True
+                End Sub) _
+            .Aspetta("GMT + 0 con ora solare: un'ora in più", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/06/09 - 01.30.00")
+        imposta(Sub(fuso) fuso.Chk_Utilizza.Checked = False) _
+            .Aspetta("fuso non usato: ora com'è", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/06/09 - 23.40.00")
         copione.Esegui()
-        Assert.Equal("7", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "Fuso"))
-        Assert.Equal("0", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "SolareLegale"))
-        Assert.Equal("1", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "FusoUsa"))
+        Assert.Equal("12", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "Fuso"))
+        Assert.Equal("1", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "SolareLegale"))
+        Assert.Equal("0", Leggi_INI(File_Programma("Impostazioni.ini"), "Fuso", "FusoUsa"))
     End Sub
 
     <Fact>
@@ -73,10 +85,15 @@ Public Class Test_Dialoghi
     End Sub
 
     <Fact>
-    Public Sub Account_Del_Produttore_Vede_Log_SMTP_PIN_E_Account()
+    Public Sub Account_Del_Produttore_Digitato_Vede_Log_SMTP_PIN_E_Crea_Un_Amministratore()
         Preparazione()
         Dim copione As New Copione
-        Accedi(copione, "ADMIN_USER_PLACEHOLDER", "ADMIN_PASSWORD_PLACEHOLDER") _
+        copione.Fai(Sub()
+                        Digita(copione.Login.TXT_User, "ADMIN_USER_PLACEHOLDER")
+                        Digita(copione.Login.TXT_Password, "ADMIN_PASSWORD_PLACEHOLDER")
+                        copione.Login.BT_OK.PerformClick()
+                    End Sub) _
+            .Aspetta("Frm_Menu aperto", Function() FrmMenu IsNot Nothing AndAlso FrmMenu.Visible) _
             .Fai(Sub()
                      Assert.Equal("FUTURA", CStr(ACCESSO))
                      Assert.True(FrmMenu.TXT_LOG.Visible)
@@ -85,9 +102,18 @@ Public Class Test_Dialoghi
                      Assert.True(FrmMenu.BT_GPRSImposta_SMTP.Visible)
                      FrmMenu.TabControl1.SelectedTab = FrmMenu.Tab_Info
                      Assert.True(FrmMenu.TXT_INFO_PIN.Visible)
-                     Assert.True(FrmMenu.Menu_Strumenti_Accesso.Enabled)
-                 End Sub)
+                     FrmMenu.Menu_Strumenti_Accesso.PerformClick()
+                 End Sub) _
+            .Aspetta("Frm_Accesso_SET", Function() copione.Finestra(Of Frm_Accesso_SET)() IsNot Nothing) _
+            .Fai(Sub()
+                     copione.Finestra(Of Frm_Accesso_SET)().TXT_User.Text = "Mario"
+                     copione.Finestra(Of Frm_Accesso_SET)().TXT_Password.Text = "segreto"
+                     copione.Finestra(Of Frm_Accesso_SET)().CMB_User.SelectedIndex = 0
+                     copione.Finestra(Of Frm_Accesso_SET)().BT_Salva.PerformClick()
+                 End Sub) _
+            .Aspetta("primo amministratore in lista", Function() copione.Finestra(Of Frm_Accesso_SET)().List_Accesso.Items.Count = 1)
         copione.Esegui()
+        Assert.Equal(1, Conta_Righe("SELECT * FROM accessi WHERE Username='Mario' AND admin_guest='AMMINISTRATORE'"))
     End Sub
 
     <Fact>

@@ -126,11 +126,13 @@ Public Class Test_Impostazioni
     End Sub
 
     <Fact>
-    Public Sub GPRS_Con_Gestore_Predefinito()
+    Public Sub GPRS_Con_Gestore_Predefinito_O_APN_Personalizzato()
         Con_Localizzatore(Sub(c)
                               c.Fai(Sub()
                                         FrmMenu.CMB_GPRSGestore.SelectedIndex = 2
                                         Assert.Equal("internet.wind", FrmMenu.TXT_GPRSAPN.Text)
+                                        FrmMenu.CMB_GPRSGestore.SelectedIndex = 3
+                                        FrmMenu.TXT_GPRSAPN.Text = "web.example.it"
                                         FrmMenu.TXT_GPRSUsername.Text = "utente"
                                         FrmMenu.TXT_GPRSPassword.Text = "segreta"
                                     End Sub)
@@ -140,8 +142,8 @@ Public Class Test_Impostazioni
                               c.Fai(Sub() FrmMenu.CMB_GPRSGestore.SelectedIndex = 1)
                               Rileggi(c)
                           End Sub)
-        Assert.Equal("internet.wind", FrmMenu.TXT_GPRSAPN.Text)
-        Assert.Equal(2, FrmMenu.CMB_GPRSGestore.SelectedIndex)
+        Assert.Equal("web.example.it", FrmMenu.TXT_GPRSAPN.Text)
+        Assert.Equal(3, FrmMenu.CMB_GPRSGestore.SelectedIndex)
         Assert.Equal("utente", FrmMenu.TXT_GPRSUsername.Text)
         Assert.Equal("segreta", FrmMenu.TXT_GPRSPassword.Text)
     End Sub
@@ -242,14 +244,14 @@ Public Class Test_Impostazioni
                                         FrmMenu.CMB_DestinatariMOVFERM.SelectedIndex = 3
                                         FrmMenu.CMB_DestinatariAutoreport.SelectedIndex = 1
                                         FrmMenu.CMB_DestinatariSquilli.SelectedIndex = 6
-                                        FrmMenu.CMB_DestinatariGeofence.SelectedIndex = 2
+                                        FrmMenu.CMB_DestinatariGeofence.SelectedIndex = 1
                                     End Sub)
                               Scrivi(c, Function() FrmMenu.BT_DestinatariSMS, "1021,005")
                               Scrivi(c, Function() FrmMenu.BT_DestinatariMAIL, "1022,002")
                               Scrivi(c, Function() FrmMenu.BT_DestinatariMOVFERM, "0708,051")
                               Scrivi(c, Function() FrmMenu.BT_DestinatariAutoreport, "0709,069")
                               Scrivi(c, Function() FrmMenu.BT_DestinatariSquillo, "0710,057")
-                              Scrivi(c, Function() FrmMenu.BT_DestinatariGeofence, "0769,085")
+                              Scrivi(c, Function() FrmMenu.BT_DestinatariGeofence, "0769,069")
                               c.Fai(Sub()
                                         FrmMenu.CHK_DestinatariSMS1.Checked = False
                                         FrmMenu.CHK_DestinatariMAIL2.Checked = False
@@ -265,7 +267,7 @@ Public Class Test_Impostazioni
         Assert.Equal(3, FrmMenu.CMB_DestinatariMOVFERM.SelectedIndex)
         Assert.Equal(1, FrmMenu.CMB_DestinatariAutoreport.SelectedIndex)
         Assert.Equal(6, FrmMenu.CMB_DestinatariSquilli.SelectedIndex)
-        Assert.Equal(2, FrmMenu.CMB_DestinatariGeofence.SelectedIndex)
+        Assert.Equal(1, FrmMenu.CMB_DestinatariGeofence.SelectedIndex)
     End Sub
 
     <Fact>

@@ -63,14 +63,17 @@ Public Class Test_Percorso
     <Fact>
     Public Sub Tempo_Reale_Con_Fuso_Orario()
         Preparazione()
+        ' A longer line, as the player leaves it: each fix must replace it whole.
+        File.WriteAllText(File_Programma("Coordinata.txt"), "45.4689|N|009.1987|E|27/06/09|10.00.30|8|1F|Coordinata")
         Using New Localizzatore_Su_COM1()
             Dim copione As New Copione
             Test_Collegamento.Collega(copione, "OSPITE", "") _
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("attivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT ATTIVATO") AndAlso FrmMenu.Tool_RealTime.Pushed) _
                 .Aspetta("punto 2", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/06/09 - 18.34.28") _
-                .Fai(Sub() Assert.Matches("^45\.46\d\d\|N\|009\.\d{4}\|E\|27/06/09\|18\.3\d\.\d\d\|Coordinata", File.ReadAllText(File_Programma("Coordinata.txt")))) _
+                .Fai(Sub() Assert.Matches("^45\.46\d\d\|N\|009\.\d{4}\|E\|27/06/09\|18\.3\d\.\d\d\|Coordinata\z", File.ReadAllText(File_Programma("Coordinata.txt")))) _
                 .Aspetta("dopo mezzanotte", Function() FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 28/6/2009 - 01.59.30") _
+                .Fai(Sub() Assert.Matches("\|28/06/09\|01\.59\.30\|Coordinata\z", File.ReadAllText(File_Programma("Coordinata.txt")))) _
                 .Fai(Sub() Premi(FrmMenu.Tool_RealTime)) _
                 .Aspetta("disattivato", Function() FrmMenu.TXT_LOG.Text.Contains("REALT DISATTIVATO") AndAlso Not FrmMenu.Tool_RealTime.Pushed)
             copione.Attesa_Massima = 15
