@@ -64,11 +64,11 @@ Public Module Ambiente
         Conn_ChiudiDistruggi()
     End Function
 
-    ''' <summary>Steps that log in on Frm_Accesso and wait for Frm_Menu.</summary>
+    ''' <summary>Steps that type the user and password on Frm_Accesso, log in and wait for Frm_Menu.</summary>
     Public Function Accedi(ByVal copione As Copione, ByVal utente As String, ByVal password As String) As Copione
         Return copione.Fai(Sub()
-                               copione.Login.TXT_User.Text = utente
-                               copione.Login.TXT_Password.Text = password
+                               Digita(copione.Login.TXT_User, utente)
+                               Digita(copione.Login.TXT_Password, password)
                                copione.Login.BT_OK.PerformClick()
                            End Sub) _
             .Aspetta("Frm_Menu aperto", Function() FrmMenu IsNot Nothing AndAlso FrmMenu.Visible)

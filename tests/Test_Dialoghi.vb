@@ -88,12 +88,7 @@ Public Class Test_Dialoghi
     Public Sub Account_Del_Produttore_Digitato_Vede_Log_SMTP_PIN_E_Crea_Un_Amministratore()
         Preparazione()
         Dim copione As New Copione
-        copione.Fai(Sub()
-                        Digita(copione.Login.TXT_User, "ADMIN_USER_PLACEHOLDER")
-                        Digita(copione.Login.TXT_Password, "ADMIN_PASSWORD_PLACEHOLDER")
-                        copione.Login.BT_OK.PerformClick()
-                    End Sub) _
-            .Aspetta("Frm_Menu aperto", Function() FrmMenu IsNot Nothing AndAlso FrmMenu.Visible) _
+        Accedi(copione, "ADMIN_USER_PLACEHOLDER", "ADMIN_PASSWORD_PLACEHOLDER") _
             .Fai(Sub()
                      Assert.Equal("FUTURA", CStr(ACCESSO))
                      Assert.True(FrmMenu.TXT_LOG.Visible)
@@ -106,10 +101,12 @@ Public Class Test_Dialoghi
                  End Sub) _
             .Aspetta("Frm_Accesso_SET", Function() copione.Finestra(Of Frm_Accesso_SET)() IsNot Nothing) _
             .Fai(Sub()
-                     copione.Finestra(Of Frm_Accesso_SET)().TXT_User.Text = "Mario"
-                     copione.Finestra(Of Frm_Accesso_SET)().TXT_Password.Text = "segreto"
-                     copione.Finestra(Of Frm_Accesso_SET)().CMB_User.SelectedIndex = 0
-                     copione.Finestra(Of Frm_Accesso_SET)().BT_Salva.PerformClick()
+                     With copione.Finestra(Of Frm_Accesso_SET)()
+                         .TXT_User.Text = "Mario"
+                         .TXT_Password.Text = "segreto"
+                         .CMB_User.SelectedIndex = 0
+                         .BT_Salva.PerformClick()
+                     End With
                  End Sub) _
             .Aspetta("primo amministratore in lista", Function() copione.Finestra(Of Frm_Accesso_SET)().List_Accesso.Items.Count = 1)
         copione.Esegui()
