@@ -22,10 +22,10 @@ Module Database
     ''' <param name="Percorso">Stringa. Percorso del DB da aprire.</param>
     Public Function Conn_Percorso(ByVal Connessione As ADODB.Connection, ByVal Percorso As String)
         ' The path sits in single quotes so that characters such as ';' inside it stay part of the
-        ' Data Source value.
+        ' Data Source value; an apostrophe in it is doubled, as the quoting asks.
         Connessione.ConnectionString = "Provider=" & _
           "Microsoft.Jet.OLEDB.4.0;" & _
-          "Data Source='" & Percorso & "';"
+          "Data Source='" & Replace(Percorso, "'", "''") & "';"
     End Function
 
     ''' <summary>
@@ -50,7 +50,8 @@ Module Database
     ''' Distruzione della connessione.
     ''' </summary>
     ''' <param name="Connessione">ADODB.Connection. Connessione da gestire.</param>
-    Public Function Conn_Distruggi(ByVal Connessione As ADODB.Connection)
+    Public Function Conn_Distruggi(ByRef Connessione As ADODB.Connection)
+        ' ByRef, as in Conn_Crea, so that the caller's variable, such as CONN, is cleared.
         Connessione = Nothing
 
     End Function
@@ -119,7 +120,7 @@ Module Database
     ''' Distruzione del recordset.
     ''' </summary>
     ''' <param name="Recordset">ADODB.Recordset. Recordset da gestire.</param>
-    Public Function RS_Distruggi(ByVal Recordset As ADODB.Recordset)
+    Public Function RS_Distruggi(ByRef Recordset As ADODB.Recordset)
         Recordset = Nothing
 
     End Function

@@ -136,8 +136,8 @@ Public Class Frm_Impostazioni
         Dim Messaggio As String
         ' Verifica se il numero non sia già presente nel DB sia in fase di modifica che di
         ' inserimento. Il numero dovrà per forza essere diverso da quelli già inseriti.
-        ' Fa eccezione per il nome.
-        If FUNZIONE = "Inserisci" Or FUNZIONE = "" Then
+        ' Fa eccezione per il nome, e in modifica il numero rimasto uguale a quello selezionato.
+        If FUNZIONE = "Inserisci" Or FUNZIONE = "" Or (FUNZIONE = "Modifica" And TXT_Numero.Text <> NUMERO_LISTA) Then
             If Numero_Esiste_MDB(TXT_Numero.Text) Then
                 Errore = True
                 Messaggio = "Il numero di telefono inserito è già presente in lista."

@@ -105,7 +105,9 @@ Partial Public Class Frm_Menu
 #Region "Aggiorna FORM Menu e le varie azioni"
     Private Sub Aggiorna_Form()
         If File_Esiste(PERCORSO_SFW & "Immagini\Logo.jpg") Then
-            ' Image.FromFile keeps the file locked while the image is in use.
+            ' Image.FromFile keeps the file locked while the image is in use, so the image loaded
+            ' by the previous call is released first.
+            If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
             PictureBox1.Image = Image.FromFile(PERCORSO_SFW & "Immagini\Logo.jpg")
         End If
 
@@ -462,6 +464,7 @@ Partial Public Class Frm_Menu
                 ' the new settings, and that may open the port.
                 Enabled = False
                 FormImpostazioni.ShowDialog()
+                FormImpostazioni.Dispose()
                 Enabled = True
                 Aggiorna_Form()
             Case 20
@@ -489,6 +492,7 @@ Partial Public Class Frm_Menu
         FormImpostazioniFuso = New Frm_Impostazioni_Fuso
         Enabled = False
         FormImpostazioniFuso.ShowDialog()
+        FormImpostazioniFuso.Dispose()
         Enabled = True
     End Sub
 #End Region
@@ -496,6 +500,7 @@ Partial Public Class Frm_Menu
         FrmAbout = New Frm_About
         Enabled = False
         FrmAbout.ShowDialog()
+        FrmAbout.Dispose()
         Enabled = True
     End Sub
 #Region "Sottomenu Strumenti"
@@ -505,6 +510,7 @@ Partial Public Class Frm_Menu
         Scheda = 1
         Enabled = False
         FormImpostazioni.ShowDialog()
+        FormImpostazioni.Dispose()
         Enabled = True
         Aggiorna_Form()
     End Sub
@@ -512,17 +518,20 @@ Partial Public Class Frm_Menu
         FormAccessoSET = New Frm_Accesso_SET
         Enabled = False
         FormAccessoSET.ShowDialog()
+        FormAccessoSET.Dispose()
         Enabled = True
     End Sub
 #End Region
     Private Sub Timer_DataOra_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_DataOra.Tick
         Dim Giorno, Mese, Anno, Ora, Minuti, Secondi As String
-        Giorno = Now.Day
-        Mese = Now.Month
-        Anno = Now.Year
-        Ora = Now.Hour
-        Minuti = Now.Minute
-        Secondi = Now.Second
+        ' Every part comes from the same instant.
+        Dim Adesso As Date = Now
+        Giorno = Adesso.Day
+        Mese = Adesso.Month
+        Anno = Adesso.Year
+        Ora = Adesso.Hour
+        Minuti = Adesso.Minute
+        Secondi = Adesso.Second
 
         ' Single-digit values get a leading zero, so 7 becomes "07". The year only gets one when
         ' it is below 10.
@@ -552,6 +561,7 @@ Partial Public Class Frm_Menu
         Scheda = 1
         Enabled = False
         FormImpostazioni.ShowDialog()
+        FormImpostazioni.Dispose()
         Enabled = True
         Aggiorna_Form()
     End Sub

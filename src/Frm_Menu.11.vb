@@ -30,6 +30,7 @@ Partial Public Class Frm_Menu
 
 
     Private Sub BT_FormatoSMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_FormatoSMS.Click
+        If Not Valore_Scelto(CMB_FormatoSMS) Then Exit Sub
         ' Scrittura del Formato SMS
         FUNZIONE_STR_W_LOC = 370
         FUNZIONE_STR_W_NCHR = 1
@@ -41,6 +42,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_FormatoMAIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_FormatoMAIL.Click
+        If Not Valore_Scelto(CMB_FormatoMAIL) Then Exit Sub
         ' Scrittura del Formato MAIL
         FUNZIONE_STR_W_LOC = 371
         FUNZIONE_STR_W_NCHR = 1
@@ -50,6 +52,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_FormatoReverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_FormatoReverse.Click
+        If Not Valore_Scelto(CMB_FormatoReverse) Then Exit Sub
         ' Scrittura del Formato Reverse
         FUNZIONE_STR_W_LOC = 1007
         FUNZIONE_STR_W_NCHR = 1
@@ -61,6 +64,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_GPSImposta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_GPSImposta.Click
+        If Not Valore_Scelto(CMB_GPS) Then Exit Sub
         ' Scrittura dei Parametri GPS
         FUNZIONE_STR_W_LOC = 711
         FUNZIONE_STR_W_NCHR = 1
@@ -98,6 +102,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_AutoreportImpostaMOV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_AutoreportImpostaMOV.Click
+        If Not Valore_Scelto(CMB_AutoreportMOV) Then Exit Sub
         ' Scrittura dell'Autoreport
         Dim byte1 As Integer
         Dim byte2 As Integer
@@ -108,6 +113,11 @@ Partial Public Class Frm_Menu
                 ' FIRMWARE_VERSIONE must convert to a number, because CDbl raises an error on text
                 ' that is not numeric.
                 If CDbl(FIRMWARE_VERSIONE) >= 6 And CDbl(FIRMWARE_VERSIONE) <= 254 Then
+                    ' Only this layout sends the third field, so it is checked here.
+                    If Not IsNumeric(TXT_AutoreportMOV_DEC.Text) Then
+                        MsgBox("Il tempo impostato contiene caratteri non validi.", MsgBoxStyle.Exclamation, "Errore")
+                        Exit Sub
+                    End If
                     Dim valore As Integer
                     ' The three fields are weighted 3600, 60 and 1 and summed. For example, "01",
                     ' "30" and "05" give 3600 + 1800 + 5 = 5405.
@@ -116,7 +126,11 @@ Partial Public Class Frm_Menu
                     valore = valore + TXT_AutoreportMOV_DEC.Text
                     ' The sum is split into a high and a low byte. For example, 5405 gives byte1 =
                     ' Int(5405 / 256) = 21 and byte2 = 5405 - 21 * 256 = 29. The two-byte form
-                    ' holds values up to 65535.
+                    ' holds values up to 65535 (18/12/15), so a longer time is refused.
+                    If valore > 65535 Then
+                        MsgBox("Il tempo impostato non può superare 18/12/15 (hh/mm/ss).", MsgBoxStyle.Exclamation, "Errore")
+                        Exit Sub
+                    End If
                     byte1 = Int(valore / 256)
                     byte2 = valore - byte1 * 256
                     FUNZIONE_STR_W = Chr(CMB_AutoreportMOV.SelectedIndex) & Chr(byte1) & Chr(byte2)
@@ -137,6 +151,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_AutoreportImpostaCONT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_AutoreportImpostaCONT.Click
+        If Not Valore_Scelto(CMB_Autoreport_Continuo) Then Exit Sub
         ' Scrittura dell'Autoreport
         Dim byte1 As Integer
         Dim byte2 As Integer
@@ -147,12 +162,21 @@ Partial Public Class Frm_Menu
         If IsNumeric(TXT_AutoreportContinuo_MIN.Text) = True And IsNumeric(TXT_AutoreportContinuo_SEC.Text) = True Then
             If TXT_AutoreportContinuo_MIN.Text.Length = 2 And TXT_AutoreportContinuo_SEC.Text.Length = 2 Then
                 If CDbl(FIRMWARE_VERSIONE) >= 6 And CDbl(FIRMWARE_VERSIONE) <= 254 Then
+                    If Not IsNumeric(TXT_AutoreportContinuo_DEC.Text) Then
+                        MsgBox("Il tempo impostato contiene caratteri non validi.", MsgBoxStyle.Exclamation, "Errore")
+                        Exit Sub
+                    End If
                     Dim valore As Integer
-                    ' The weighting is the same as for the MOV report: 3600, 60 and 1. For
-                    ' example, "00", "02" and "00" give 120, which is sent as bytes 0 and 120.
+                    ' The weighting and the 65535 limit are the same as for the MOV report: 3600,
+                    ' 60 and 1. For example, "00", "02" and "00" give 120, which is sent as bytes
+                    ' 0 and 120.
                     valore = TXT_AutoreportContinuo_MIN.Text * 60 * 60
                     valore = valore + (TXT_AutoreportContinuo_SEC.Text * 60)
                     valore = valore + TXT_AutoreportContinuo_DEC.Text
+                    If valore > 65535 Then
+                        MsgBox("Il tempo impostato non può superare 18/12/15 (hh/mm/ss).", MsgBoxStyle.Exclamation, "Errore")
+                        Exit Sub
+                    End If
                     byte1 = Int(valore / 256)
                     byte2 = valore - byte1 * 256
                     ' The byte order is the mode index, then the high byte, then the low byte.
@@ -171,6 +195,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_AutoreportImpostaSAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_AutoreportImpostaSAT.Click
+        If Not Valore_Scelto(CMB_Autoreport_SAT) Then Exit Sub
         ' Scrittura dell'Autoreport
         FUNZIONE_STR_W_LOC = 635
         FUNZIONE_STR_W_NCHR = 1
@@ -501,6 +526,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_SensSensibilità_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_SensSensibilità.Click
+        If Not Valore_Scelto(CMB_SensSensibilità) Then Exit Sub
         ' Scrittura della sensibilità
         FUNZIONE_STR_W_LOC = 706
         FUNZIONE_STR_W_NCHR = 1
@@ -512,6 +538,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_SensAllarme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_SensAllarme.Click
+        If Not Valore_Scelto(CMB_SensAllarme) Then Exit Sub
         ' Scrittura della abilitazione al sensore
         FUNZIONE_STR_W_LOC = 700
         FUNZIONE_STR_W_NCHR = 1

@@ -10,7 +10,18 @@ Partial Public Class Frm_Menu
     Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 #End Region
+    ''' <summary>
+    ''' True when the list has an item selected. Otherwise it asks for one and the write stops,
+    ''' since Chr(-1) fails and the value sent would be empty or left over from another write.
+    ''' </summary>
+    Private Function Valore_Scelto(ByVal lista As System.Windows.Forms.ComboBox) As Boolean
+        If lista.SelectedIndex >= 0 Then Return True
+        MsgBox("Selezionare un valore dalla lista.", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, "Errore")
+        Return False
+    End Function
+
     Private Sub BT_SensFermata_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_SensFermata.Click
+        If Not Valore_Scelto(CMB_SensFermata) Then Exit Sub
 
         FUNZIONE_STR_W_LOC = 707
         FUNZIONE_STR_W_NCHR = 1
@@ -63,11 +74,12 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_DestinatariMOVFERM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariMOVFERM.Click
+        If Not Valore_Scelto(CMB_DestinatariMOVFERM) Then Exit Sub
 
         FUNZIONE_STR_W_LOC = 708
         FUNZIONE_STR_W_NCHR = 1
-        ' There is no Case Else, so an index outside 0-6, including -1 for no selection, leaves
-        ' FUNZIONE_STR_W holding the previous value, which is then sent.
+        ' There is no Case Else: with no selection (-1) Valore_Scelto has already stopped the
+        ' write, so the previous value in FUNZIONE_STR_W is never sent.
         Select Case CMB_DestinatariMOVFERM.SelectedIndex
         Case 0
             FUNZIONE_STR_W = "S"
@@ -89,6 +101,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_DestinatariAutoreport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariAutoreport.Click
+        If Not Valore_Scelto(CMB_DestinatariAutoreport) Then Exit Sub
 
         FUNZIONE_STR_W_LOC = 709
         FUNZIONE_STR_W_NCHR = 1
@@ -113,6 +126,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_DestinatariGeofence_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariGeofence.Click
+        If Not Valore_Scelto(CMB_DestinatariGeofence) Then Exit Sub
 
         FUNZIONE_STR_W_LOC = 769
         FUNZIONE_STR_W_NCHR = 1
@@ -137,6 +151,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_DestinatariSquillo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariSquillo.Click
+        If Not Valore_Scelto(CMB_DestinatariSquilli) Then Exit Sub
 
         FUNZIONE_STR_W_LOC = 710
         FUNZIONE_STR_W_NCHR = 1
@@ -162,6 +177,7 @@ Partial Public Class Frm_Menu
 
 
     Private Sub BT_LOGMovON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_LOGMovON.Click
+        If Not Valore_Scelto(CMB_LOGMov) Then Exit Sub
         FUNZIONE_STR_W_LOC = 715
         FUNZIONE_STR_W_NCHR = 1
         ' The combo index itself is the value sent, so reordering the items changes what the
@@ -197,6 +213,7 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_LOGContinuoON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_LOGContinuoON.Click
+        If Not Valore_Scelto(CMB_LOGContinua) Then Exit Sub
         FUNZIONE_STR_W_LOC = 716
         FUNZIONE_STR_W_NCHR = 1
         FUNZIONE_STR_W = VB.Chr(CMB_LOGContinua.SelectedIndex)

@@ -86,12 +86,13 @@ Partial Public Class Frm_Menu
                     Calcolo_Fuso(data_corretta, ora_corretta)
                     StatusPanel_DataOra.Text = "Data/Ora: " & data_corretta & " - " & ora_corretta
 
-                    ' Status V means no fix; only fixed positions are written to the file.
+                    ' Status V means no fix; only fixed positions are written to the file, and only
+                    ' from a line that reaches the date (field 9).
                     If stringhe(2) = "V" Then
                         StatusPanel_FIX.Text = "Segnale: NO FIX"
                     Else
                         StatusPanel_FIX.Text = "Segnale: FIX"
-                        Scrivi_File_Coordinata(stringhe(3), stringhe(5), Format(CDate(data_corretta), "dd/MM/yy"), Mid(ora_corretta, 1, 2) & "." & Mid(ora_corretta, 4, 2) & "." & Mid(ora_corretta, 7, 2), stringhe(4), stringhe(6))
+                        If UBound(stringhe) >= 9 Then Scrivi_File_Coordinata(stringhe(3), stringhe(5), Format(CDate(data_corretta), "dd/MM/yy"), Mid(ora_corretta, 1, 2) & "." & Mid(ora_corretta, 4, 2) & "." & Mid(ora_corretta, 7, 2), stringhe(4), stringhe(6))
                     End If
                     ' A stream of RMC lines means real time is running, so the map real-time
                     ' button is disabled, as in Case R.

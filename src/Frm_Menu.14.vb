@@ -304,8 +304,19 @@ Partial Public Class Frm_Menu
                     campi_m = Split(COORDINATA_PREC, "A")
                     ''Preleva le coordinate relative della spedizione attuale (punto 2 e 3)
                     campi_a = Split(Mid(stringa, 14), "A")
-                    ' Field 9 is cut at the first "F". An empty result becomes "0", so CInt below
-                    ' always gets a number.
+                    ' A lone "0" in field 7 stood for the state "0A", as for the absolute records
+                    ' below: it becomes 10 and fields 9 and 10 move back into 8 and 9, so that
+                    ' the deltas below meet the fields they belong to.
+                    For Each campi_r As String() In {campi_m, campi_a}
+                        If campi_r(7) = "0" Then
+                            campi_r(7) = "10"
+                            campi_r(8) = campi_r(9)
+                            campi_r(9) = campi_r(10)
+                        End If
+                    Next
+                    ' Field 9 is cut at the first "F", and its last character, the CR that ends
+                    ' the line, is left out. An empty result becomes "0", so CInt below always
+                    ' gets a number.
                     strN = ""
                     If campi_m(9).Length > 0 Then
                         For idx_car = 1 To campi_m(9).Length - 1

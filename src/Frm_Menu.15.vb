@@ -15,6 +15,7 @@ Partial Public Class Frm_Menu
 
 #Region "GEOFENCE"
     Private Sub BT_GeofenceON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_GeofenceON.Click
+        If Not Valore_Scelto(CMB_Geofence) Then Exit Sub
         ' Geofence on/off is a single character at 768, taken from CMB_Geofence below.
         FUNZIONE_STR_W_LOC = 768
         FUNZIONE_STR_W_NCHR = 1
@@ -169,8 +170,9 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub BT_INFO_ImpostaPIN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_INFO_ImpostaPIN.Click
-        ' Exactly four characters, and the whole text must pass IsNumeric.
-        If TXT_INFO_PIN.Text.Length = 4 And IsNumeric(TXT_INFO_PIN.Text) Then
+        ' Exactly four characters, all of them digits (a sign, point or exponent would pass
+        ' IsNumeric).
+        If TXT_INFO_PIN.Text.Length = 4 And TXT_INFO_PIN.Text Like "####" Then
             ' Send stringa
             FUNZIONE_STR_W_LOC = 630    ' PIN locazione (630)
             FUNZIONE_STR_W_NCHR = 1

@@ -91,8 +91,9 @@ Partial Public Class Frm_Menu
             ' The INI keeps these formats 1-based, while SelectedIndex is 0-based. For example, 1
             ' selects the first item.
             CMB_FormatoSMS.SelectedIndex = AppoggioNumero - 1          'bene
-            AppoggioNumero = CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "FormatoEMAIL"))
-            CMB_FormatoMAIL.SelectedIndex = AppoggioNumero - 1         'bene
+            ' Read in the same statement, so a missing value leaves the combo as it was instead of
+            ' taking the SMS format left in AppoggioNumero.
+            CMB_FormatoMAIL.SelectedIndex = CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "FormatoEMAIL")) - 1         'bene
             AppoggioNumero = CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "FormatoReverse_ONOFF"))
             ' Unlike the two formats above, this value is already 0-based.
             CMB_FormatoReverse.SelectedIndex = AppoggioNumero          'bene
@@ -188,6 +189,9 @@ Partial Public Class Frm_Menu
             '************************************************************************
 
             'ROUTE +++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            ' Each route is cleared first, so a missing value matches no case and leaves its combo
+            ' as it was instead of taking the route read before it.
+            AppoggioElemento = ""
             AppoggioElemento = Chr(CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Avviso_Fermata_Route")))
             Select Case (AppoggioElemento)
                 Case ("S")
@@ -205,6 +209,7 @@ Partial Public Class Frm_Menu
                 Case ("9")
                     CMB_DestinatariMOVFERM.SelectedIndex = 6
             End Select
+            AppoggioElemento = ""
             AppoggioElemento = Chr(CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Avviso_Autoreport_Route")))
             Select Case (AppoggioElemento)
                 Case ("S")
@@ -222,6 +227,7 @@ Partial Public Class Frm_Menu
                 Case ("9")
                     CMB_DestinatariAutoreport.SelectedIndex = 6
             End Select
+            AppoggioElemento = ""
             AppoggioElemento = Chr(CInt(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Avviso_Squillo_Route")))
             Select Case (AppoggioElemento)
                 Case ("S")

@@ -170,6 +170,7 @@ Partial Public Class Frm_Menu
 
         Me.Enabled = False
         FormImpostazioni.ShowDialog()
+        FormImpostazioni.Dispose()
         Me.Enabled = True
 
         Aggiorna_Form()
@@ -182,6 +183,7 @@ Partial Public Class Frm_Menu
 
         Me.Enabled = False
         FormChiamata.ShowDialog()
+        FormChiamata.Dispose()
         Me.Enabled = True
 
         Aggiorna_Form()
@@ -302,13 +304,14 @@ Partial Public Class Frm_Menu
             Select Case PULSANTE
                 Case ""
                     ' From the start the counter is reset to 0, so the increment below lands on
-                    ' record 1.
+                    ' record 1. A stream the position bar left open already stands just after
+                    ' record NUM_ATTUALE, so the counter is kept.
                     If Not FILE_APERTO Then
                         Apri_File_Stream_Lettura(PERCORSO_FILE_PLAYER)
                         FILE_APERTO = True
+                        ' Partendo dalla posizione iniziale NON rileggo la prima coordinata
+                        NUM_ATTUALE = 0
                     End If ' END If
-                    ' Partendo dalla posizione iniziale NON rileggo la prima coordinata
-                    NUM_ATTUALE = 0
                 ' After a previous Next the stream already stands just after record NUM_ATTUALE,
                 ' so no skip is needed.
                 Case "NEXT"
@@ -529,13 +532,13 @@ Partial Public Class Frm_Menu
         segmento_LATITUDINE = Split(segmento(0), ".")
 
         'Primi e secondi impostati nel modo giusto per google
-        OBJECT_LATITUDINE = segmento_LATITUDINE(0) & "." & (segmento_LATITUDINE(1) * 60)
+        OBJECT_LATITUDINE = segmento_LATITUDINE(0) & "." & Format(Val("0." & segmento_LATITUDINE(1)) * 600000, "000000")
 
-        ' For both coordinates the digits after the dot are read as a whole number, multiplied by
-        ' 60 and appended after the integer part. "45.5" becomes "45.300" and "45.25" becomes
-        ' "45.1500".
+        ' For both coordinates the fraction of a degree becomes minutes, written after the dot
+        ' as two digits and four decimals. "45.4652" becomes "45.279120", "45.5" becomes
+        ' "45.300000" and "45.05" becomes "45.030000".
         segmento_LONGITUDINE = Split(segmento(2), ".")
-        OBJECT_LONGITUDINE = segmento_LONGITUDINE(0) & "." & (segmento_LONGITUDINE(1) * 60)
+        OBJECT_LONGITUDINE = segmento_LONGITUDINE(0) & "." & Format(Val("0." & segmento_LONGITUDINE(1)) * 600000, "000000")
 
         StatusPanel_Latitudine.Text = "Latitudine: " & OBJECT_LATITUDINE & "/" & segmento(1)
         StatusPanel_Longitudine.Text = "Longitudine: " & OBJECT_LONGITUDINE & "/" & segmento(3)
@@ -603,7 +606,7 @@ Partial Public Class Frm_Menu
         param = LAT & SEGMENTO(0) & AND1 & LON & SEGMENTO(2) & AND1 & DATA & SEGMENTO(4) & AND1 & ORA & SEGMENTO(5)
 
         ' post data content type x-www-form-urlencoded
-        CONTENT = "Content-Type: " & "application/x-www-form-urlencoded" & vbLf & vbCr
+        CONTENT = "Content-Type: " & "application/x-www-form-urlencoded" & vbCrLf
 
         'converto i parametri in byte per inviare i dati per posting
         PostData = System.Text.Encoding.ASCII.GetBytes(param)
@@ -670,7 +673,7 @@ Partial Public Class Frm_Menu
             MsgBox("E' attualmente attivata la gestione in RealTime, si prega di disattaivarla prima di effettuare un player di un tracciato (file .svm).", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Attenzione")
         Else
             ' The loaded file is dropped only on Yes. Timer, command, path and stream flag are
-            ' cleared before the import runs.
+            ' cleared, and an open stream closed, before the import runs.
             If PERCORSO_FILE_PLAYER.Length > 0 Then
                 If MsgBox("Un file è attualmente aperto, si desidera chiudere il file corrente e aprirne uno nuovo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Apri...") = MsgBoxResult.Yes Then
 
@@ -679,6 +682,7 @@ Partial Public Class Frm_Menu
                     PERCORSO_FILE_PLAYER = ""
                     TXT_Percorso.Text = ""
 
+                    If FILE_APERTO Then Chiudi_File_Stream_r()
                     FILE_APERTO = False
 
                     Menu_PercorsoIMP_SVM_Click(sender, e)
@@ -779,6 +783,7 @@ Partial Public Class Frm_Menu
         Geofence_Coordinata = TXT_GeofenceLAT1.Text
 
         FormGeofence.ShowDialog()
+        FormGeofence.Dispose()
 
         TXT_GeofenceLAT1.Text = Geofence_Coordinata
     End Sub
@@ -790,6 +795,7 @@ Partial Public Class Frm_Menu
         Geofence_Coordinata = TXT_GeofenceLONG1.Text
 
         FormGeofence.ShowDialog()
+        FormGeofence.Dispose()
 
         TXT_GeofenceLONG1.Text = Geofence_Coordinata
     End Sub
@@ -801,6 +807,7 @@ Partial Public Class Frm_Menu
         Geofence_Coordinata = TXT_GeofenceLAT2.Text
 
         FormGeofence.ShowDialog()
+        FormGeofence.Dispose()
 
         TXT_GeofenceLAT2.Text = Geofence_Coordinata
     End Sub
@@ -812,6 +819,7 @@ Partial Public Class Frm_Menu
         Geofence_Coordinata = TXT_GeofenceLONG2.Text
 
         FormGeofence.ShowDialog()
+        FormGeofence.Dispose()
 
         TXT_GeofenceLONG2.Text = Geofence_Coordinata
     End Sub

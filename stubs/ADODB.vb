@@ -15,8 +15,8 @@ Namespace Global.ADODB
         Friend Sqlite As SqliteConnection
 
         Public Sub Open()
-            Dim sorgente As Match = Regex.Match(ConnectionString, "Data Source\s*=\s*'?([^';]*)'?", RegexOptions.IgnoreCase)
-            Dim percorso As String = sorgente.Groups(1).Value.Replace("\", "/")
+            Dim sorgente As Match = Regex.Match(ConnectionString, "Data Source\s*=\s*(?:'((?:[^']|'')*)'|([^;]*))", RegexOptions.IgnoreCase)
+            Dim percorso As String = (sorgente.Groups(1).Value & sorgente.Groups(2).Value).Replace("''", "'").Replace("\", "/")
             If Not System.IO.File.Exists(percorso) Then Throw New System.IO.FileNotFoundException("Database non trovato: " & percorso)
             Sqlite = New SqliteConnection("Data Source=" & percorso & ";Version=3")
             Sqlite.Open()

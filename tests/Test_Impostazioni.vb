@@ -173,6 +173,25 @@ Public Class Test_Impostazioni
                                         FrmMenu.TXT_AutoreportMOV_DEC.Text = "00"
                                         FrmMenu.CMB_Autoreport_SAT.SelectedIndex = 2
                                     End Sub)
+                              ' Over 65535 s, or a third field that is not a number, nothing is written.
+                              c.Fai(Sub()
+                                        FrmMenu.TXT_AutoreportMOV_MIN.Text = "19"
+                                        Clic(FrmMenu.BT_AutoreportImpostaMOV)
+                                        FrmMenu.TXT_AutoreportContinuo_MIN.Text = "19"
+                                        Clic(FrmMenu.BT_AutoreportImpostaCONT)
+                                        FrmMenu.TXT_AutoreportMOV_MIN.Text = "00"
+                                        FrmMenu.TXT_AutoreportMOV_DEC.Text = ""
+                                        Clic(FrmMenu.BT_AutoreportImpostaMOV)
+                                        FrmMenu.TXT_AutoreportContinuo_MIN.Text = "01"
+                                        FrmMenu.TXT_AutoreportContinuo_DEC.Text = "x"
+                                        Clic(FrmMenu.BT_AutoreportImpostaCONT)
+                                        FrmMenu.TXT_AutoreportMOV_DEC.Text = "00"
+                                        FrmMenu.TXT_AutoreportContinuo_DEC.Text = "05"
+                                    End Sub) _
+                               .Rispondi("Il tempo impostato non può superare 18/12/15", DialogResult.OK) _
+                               .Rispondi("Il tempo impostato non può superare 18/12/15", DialogResult.OK) _
+                               .Rispondi("Il tempo impostato contiene caratteri non validi.", DialogResult.OK) _
+                               .Rispondi("Il tempo impostato contiene caratteri non validi.", DialogResult.OK)
                               Scrivi(c, Function() FrmMenu.BT_AutoreportImpostaCONT, "0705,029")
                               Scrivi(c, Function() FrmMenu.BT_AutoreportImpostaMOV, "0714,120")
                               Scrivi(c, Function() FrmMenu.BT_AutoreportImpostaSAT, "0635,005")
@@ -274,6 +293,14 @@ Public Class Test_Impostazioni
     Public Sub LOG_Con_Controlli_Dei_Tempi()
         Con_Localizzatore(Sub(c)
                               c.Fai(Sub()
+                                        FrmMenu.CMB_LOGMov.SelectedIndex = -1
+                                        FrmMenu.CMB_LOGContinua.SelectedIndex = -1
+                                        Clic(FrmMenu.BT_LOGMovON)
+                                        Clic(FrmMenu.BT_LOGContinuoON)
+                                    End Sub) _
+                               .Rispondi("Selezionare un valore dalla lista.", DialogResult.OK) _
+                               .Rispondi("Selezionare un valore dalla lista.", DialogResult.OK) _
+                               .Fai(Sub()
                                         FrmMenu.TXT_LogMOV_MIN.Text = "00"
                                         FrmMenu.TXT_LogMOV_SEC.Text = "00"
                                         Clic(FrmMenu.BT_LOGMovFrequenza)

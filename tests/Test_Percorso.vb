@@ -44,6 +44,26 @@ Public Class Test_Percorso
     End Sub
 
     <Fact>
+    Public Sub Download_Di_Punti_Relativi()
+        Preparazione()
+        ' After the first point, relative records, the last with the state 0A.
+        Dim tracciato As String = File_Programma("Tracciato_Relativi.txt")
+        File.WriteAllLines(tracciato, {"163358,270609,45.46420,9.19010,0,0", "163428,270609,45.46520,9.19250,36,62,1F,11", "163458,270609,45.46710,9.19530,48,48,0A,9F"})
+        Using New Localizzatore_Su_COM1(opzioni:="--tracciato " & tracciato & " --relativi 1")
+            Dim copione As New Copione
+            Test_Collegamento.Collega_Amministratore(copione) _
+                .Fai(Sub() Premi(FrmMenu.Tool_Download)) _
+                .Rispondi("Download completato", DialogResult.OK) _
+                .Aspetta("salva .svm", Function() Aperto(FrmMenu.SaveFile))
+            copione.Esegui()
+        End Using
+        Assert.Equal({"163358" & vbTab & "45278520" & vbTab & "N" & vbTab & "009114060" & vbTab & "E" & vbTab & "0" & vbTab & "090627" & vbTab & "1F" & vbTab & "0" & vbTab & "8",
+                      "163428" & vbTab & "45279120" & vbTab & "N" & vbTab & "009115500" & vbTab & "E" & vbTab & "62" & vbTab & "090627" & vbTab & "1F" & vbTab & "36" & vbTab & "11",
+                      "163458" & vbTab & "45280260" & vbTab & "N" & vbTab & "009117180" & vbTab & "E" & vbTab & "48" & vbTab & "090627" & vbTab & "10" & vbTab & "48" & vbTab & "9"},
+                     File.ReadAllLines(File_Programma("Download.txt")))
+    End Sub
+
+    <Fact>
     Public Sub Cancellazione_Dei_Punti_Poi_Nessun_Punto()
         Preparazione()
         Using New Localizzatore_Su_COM1()

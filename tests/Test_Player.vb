@@ -9,7 +9,7 @@ Public Class Test_Player
     Public Sub Player_Di_Un_Percorso_Svm()
         Preparazione()
         Dim svm As String = File_Programma("Player_Test.svm")
-        File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|10.00.00|0|1F|Coordinata", "45.4652|N|009.1925|E|27/06/09|10.00.10|10.5|1F|Coordinata",
+        File.WriteAllLines(svm, {"45.4642|N|009.1901|E|27/06/09|10.00.00|0|1F|Coordinata", "45.4652|N|009.0925|E|27/06/09|10.00.10|10.5|1F|Coordinata",
                                  "45.4671|N|009.1953|E|27/06/09|10.00.20|12|1F|Coordinata", "45.4689|N|009.1987|E|27/06/09|10.00.30|8|1F|Coordinata"})
         Dim ora As Func(Of String, Boolean) = Function(testo) FrmMenu.StatusPanel_DataOra.Text = "Data/Ora: 27/06/09 - " & testo
         Dim etichetta As Func(Of String, Boolean) = Function(testo) FrmMenu.LBL_Coordinate.Text = "Coordinata " & testo
@@ -35,6 +35,10 @@ Public Class Test_Player
             .Aspetta("ultimo punto, fuso applicato", Function() ora("12.00.30") AndAlso etichetta("4/4")) _
             .Aspetta("fine, di nuovo al primo", Function() etichetta("1/4") AndAlso Not FrmMenu.Timer_Play.Enabled) _
             .Fai(Sub()
+                     FrmMenu.HScrollBar_Coordinata.Value = 2
+                     Evento(FrmMenu.HScrollBar_Coordinata, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 2))
+                     Clicca(FrmMenu.BT_Next)
+                     Assert.True(ora("12.00.20") AndAlso etichetta("3/4"))
                      Clicca(FrmMenu.BT_Play)
                      Clicca(FrmMenu.BT_Pausa)
                      Assert.False(FrmMenu.Timer_Play.Enabled)
@@ -55,6 +59,8 @@ Public Class Test_Player
                      FrmMenu.HScrollBar_Coordinata.Value = 2
                      Evento(FrmMenu.HScrollBar_Coordinata, "OnScroll", New ScrollEventArgs(ScrollEventType.ThumbPosition, 2))
                      Assert.True(ora("12.00.10") AndAlso etichetta("2/4"))
+                     Assert.Equal("Latitudine: 45.279120/N", FrmMenu.StatusPanel_Latitudine.Text)
+                     Assert.Equal("Longitudine: 009.055500/E", FrmMenu.StatusPanel_Longitudine.Text)
                      FrmMenu.BT_Chiudi.PerformClick()
                  End Sub) _
             .Rispondi("Si desidera chiudere il file percorso attualmente caricato?", DialogResult.Yes) _

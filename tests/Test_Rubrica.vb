@@ -70,6 +70,13 @@ Public Class Test_Rubrica
                  .Rispondi("Modificare i dati relativi al nominativo selezionato", DialogResult.Yes) _
                  .Aspetta("lista aggiornata", Function() f().List_Numeri.Items.Cast(Of ListViewItem)().Any(Function(r) r.Text = "Anna Rossi")) _
                  .Fai(Sub()
+                          Seleziona(f().List_Numeri, "+39111")
+                          f().Modifica.PerformClick()
+                          f().TXT_Numero.Text = "+39222"
+                          f().BT_Salva.PerformClick()
+                      End Sub) _
+                 .Rispondi("Il numero di telefono inserito è già presente in lista.", DialogResult.OK) _
+                 .Fai(Sub()
                           Seleziona(f().List_Numeri, "+39222")
                           f().Elimina.PerformClick()
                       End Sub) _

@@ -4,7 +4,8 @@
 ' Each line it sends ends with CR and LF. Its answers come from its own state: the fixes of Tracciato.txt beside it (stored points and
 ' real time), the settings memory and the e-mail slots kept in Memoria.txt beside it (or the
 ' file given with --memoria), the link state. Options: --memoria <file>, --intervallo <ms>
-' between polls (1000), --firmware <n> for a new memory (6).
+' between polls (1000), --firmware <n> for a new memory (6), --tracciato <file> in place of
+' Tracciato.txt, --relativi 1 to download every point after the first as a relative record.
 Imports System.Collections.Concurrent
 Imports System.Collections.Generic
 Imports System.Globalization
@@ -28,19 +29,23 @@ Module Localizzatore
     Private tempo_reale As Boolean
     Private prossimo_fix As Integer
     Private ultimo_nmea As DateTime
+    Private relativi As Boolean
 
     Sub Main(ByVal argomenti As String())
         Dim cartella As String = AppDomain.CurrentDomain.BaseDirectory
         file_memoria = Path.Combine(cartella, "Memoria.txt")
         Dim firmware As Integer = 6
+        Dim file_tracciato As String = Path.Combine(cartella, "Tracciato.txt")
         For i As Integer = 0 To argomenti.Length - 2 Step 2
             Select Case argomenti(i)
                 Case "--memoria" : file_memoria = argomenti(i + 1)
                 Case "--intervallo" : intervallo = CInt(argomenti(i + 1))
                 Case "--firmware" : firmware = CInt(argomenti(i + 1))
+                Case "--tracciato" : file_tracciato = argomenti(i + 1)
+                Case "--relativi" : relativi = (argomenti(i + 1) = "1")
             End Select
         Next
-        For Each riga As String In File.ReadAllLines(Path.Combine(cartella, "Tracciato.txt"))
+        For Each riga As String In File.ReadAllLines(file_tracciato)
             If riga.Trim().Length > 0 AndAlso Not riga.StartsWith("#") Then tracciato.Add(riga.Split(","c))
         Next
         punti = New List(Of String())(tracciato)
@@ -133,7 +138,7 @@ Module Localizzatore
                 Riga("DOWNLOAD")
                 Riga(Conteggio())
                 For i As Integer = 0 To punti.Count - 1
-                    Riga(Record(i + 1, punti(i)))
+                    Riga(Record(i + 1, punti(i), If(relativi AndAlso i > 0, punti(0), Nothing)))
                 Next
             Case "R"c
                 tempo_reale = Not tempo_reale
@@ -160,12 +165,33 @@ Module Localizzatore
         Return "PUNTI IN MEMORIA:" & If(punti.Count = 0, 0, punti.Count + 1).ToString("0000")
     End Function
 
-    ' Absolute download record: number, "-", number again, then the ten fields joined by "A".
-    Private Function Record(ByVal numero As Integer, ByVal fix As String()) As String
+    ' Download record: number, "-", number again, then the ten fields joined by "A". A relative
+    ' record names the absolute record it follows (base) instead, and each field but the state
+    ' (7) holds its difference from that record: empty when equal, "B" before a negative one.
+    Private Function Record(ByVal numero As Integer, ByVal fix As String(), ByVal base As String()) As String
+        Dim campi As String() = Campi_Record(fix)
+        Dim riferimento As String = numero.ToString("00000")
+        If base IsNot Nothing Then
+            Dim campi_base As String() = Campi_Record(base)
+            For n As Integer = 0 To 9
+                If n <> 7 Then campi(n) = Differenza(campi(n), campi_base(n))
+            Next
+            riferimento = "00001"
+        End If
+        Return numero.ToString("00000") & "-:" & riferimento & ":" & String.Join("A", campi)
+    End Function
+
+    ' The ten fields of a fix; a track line may add the state (7) and field 9 (1F and 8F).
+    Private Function Campi_Record(ByVal fix As String()) As String()
         Dim lat As Double = Numero_Decimale(fix(2)), lon As Double = Numero_Decimale(fix(3))
-        Dim campi As String() = {fix(0), Cifre(fix(2), 2), If(lat >= 0, "0", "1"), Cifre(fix(3), 3), If(lon >= 0, "0", "1"),
-                                 fix(5), fix(1).Substring(4, 2) & fix(1).Substring(2, 2) & fix(1).Substring(0, 2), "1F", fix(4), "8F"}
-        Return numero.ToString("00000") & "-:" & numero.ToString("00000") & ":" & String.Join("A", campi)
+        Return {fix(0), Cifre(fix(2), 2), If(lat >= 0, "0", "1"), Cifre(fix(3), 3), If(lon >= 0, "0", "1"),
+                fix(5), fix(1).Substring(4, 2) & fix(1).Substring(2, 2) & fix(1).Substring(0, 2), If(fix.Length > 6, fix(6), "1F"), fix(4), If(fix.Length > 7, fix(7), "8F")}
+    End Function
+
+    ' Difference of the numbers before any "F".
+    Private Function Differenza(ByVal valore As String, ByVal base As String) As String
+        Dim d As Long = Long.Parse(valore.Split("F"c)(0)) - Long.Parse(base.Split("F"c)(0))
+        Return If(d = 0, "", If(d < 0, "B" & (-d).ToString(), d.ToString()))
     End Function
 
     Private Function Numero_Decimale(ByVal testo As String) As Double
