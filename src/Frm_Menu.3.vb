@@ -1,8 +1,0 @@
-Partial Public Class Frm_Menu
-    Inherits System.Windows.Forms.Form
-
-#Region " Codice generato da Progettazione Windows Form "
-
-#End Region
-
-End Class
