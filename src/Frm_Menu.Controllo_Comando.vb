@@ -9,9 +9,6 @@ Imports System.Runtime.InteropServices
 
 Partial Public Class Frm_Menu
     Inherits System.Windows.Forms.Form
-#Region "Codice Creato Automaticamente"
-
-#End Region
     Private Sub Controllo_Comando(ByVal stringa As String)
         ' Any runtime error, such as a missing NMEA field or a non-numeric count, skips only the
         ' failing statement, so the later prefix checks still run on the same line.

@@ -8,8 +8,6 @@ Imports System.Drawing
 
 Partial Public Class Frm_Menu
     Inherits System.Windows.Forms.Form
-#Region "Windows Form Designer generated code "
-#End Region
     ''' <summary>
     ''' True when the list has an item selected. Otherwise it asks for one and the write stops,
     ''' since Chr(-1) fails and the value sent would be empty or left over from another write.

@@ -1,8 +1,6 @@
-#Region "Option-Import"
 Option Explicit On
 
 Imports System.Net.Sockets
-#End Region
 
 Partial Public Class Frm_Menu
     Inherits System.Windows.Forms.Form
@@ -325,11 +323,6 @@ Partial Public Class Frm_Menu
             ProgressBar.Value = ProgressBar.Value - 1
         End If
     End Sub
-
-#End Region
-
-#Region "Component_Designer_generated_code"
-
 
 #End Region
 
