@@ -37,7 +37,7 @@ Partial Public Class Frm_Accesso
             If TXT_User.Text = "OSPITE" And TXT_Password.Text = "" Then ACCESSO = "OSPITE"
         End If
         If ACCESSO = "ERRORE" Then
-            MsgBox("I dati di accesso inseriti non sono validi, pertanto verificare di averli inseriti correttamente." & Chr(13) & "Se il problema persiste contattare l'amministratore del software.", MsgBoxStyle.Critical, "Errore Accesso")
+            MsgBox("I dati di accesso inseriti non sono validi, pertanto verificare di averli inseriti correttamente." & vbCr & "Se il problema persiste contattare l'amministratore del software.", MsgBoxStyle.Critical, "Errore Accesso")
         Else
             Me.Visible = False
             FrmMenu = New Frm_Menu

@@ -387,7 +387,7 @@ Partial Public Class Frm_Menu
                         ' sent "ATD number" followed by a carriage return.
                         If Tool_Chiama.Pushed Then
                             'Non chiamato
-                            MSComm1.Output = "ATD " & Numero_Chiamare & ChrW(13)
+                            MSComm1.Output = "ATD " & Numero_Chiamare & vbCr
                             Tool_Chiama.Pushed = True
                             Funzione_ON("C")
                         Else
@@ -396,7 +396,7 @@ Partial Public Class Frm_Menu
                                 ' With no PC connection active, a space and a carriage return are
                                 ' sent. Otherwise function F is started.
                                 If StatusBar_PC.Text = "Connessione PC: Disattiva" Then
-                                    MSComm1.Output = " " & ChrW(13)
+                                    MSComm1.Output = " " & vbCr
                                     Funzione_OFF()
                                 Else
                                     Funzione_ON("F")

@@ -657,8 +657,7 @@ Partial Public Class Frm_Menu
 
     End Sub
     Private Sub Dispositivo_Non_Disponibile()
-        ' 16 is MsgBoxStyle.Critical.
-        MsgBox("Unità Localizzatore non disponibile! Verificare che il dispositivo sia acceso e funzionante.", 16, "Errore comunicazione...")
+        MsgBox("Unità Localizzatore non disponibile! Verificare che il dispositivo sia acceso e funzionante.", MsgBoxStyle.Critical, "Errore comunicazione...")
     End Sub
 
     Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

@@ -149,7 +149,7 @@ Partial Public Class Frm_Menu
             If Mid(stringa_pulita, 1, 14) = "ASPETTO MASTER" Then
                 TIMEOUT_FUNZIONE_ON = 300
                 letto_concatena = ""
-                MsgBox("Localizzatore in attesa chiamata da parte del numero Master poichè probabile primo avvio del dispositivo." & Chr(13) & "Effettuare una chiamata da dal numero che si desideri diventi il numero Master.", MsgBoxStyle.Information, "Attesa Master")
+                MsgBox("Localizzatore in attesa chiamata da parte del numero Master poichè probabile primo avvio del dispositivo." & vbCr & "Effettuare una chiamata da dal numero che si desideri diventi il numero Master.", MsgBoxStyle.Information, "Attesa Master")
             End If
         End If
 
@@ -241,7 +241,7 @@ Partial Public Class Frm_Menu
                                 ' The reported total is one more than the points logged: PUNTI IN
                                 ' MEMORIA:25 logs 24.
                                 cont_testo = cont_testo - 1
-                                TXT_LOG.AppendText("DOWNLOAD " & cont_testo & " PUNTI" & Chr(13) & Chr(10))
+                                TXT_LOG.AppendText("DOWNLOAD " & cont_testo & " PUNTI" & vbCrLf)
                             Else
                                 Funzione_OFF()
                                 MsgBox("Nessun punto memorizzato.", MsgBoxStyle.Exclamation, "Download")
@@ -298,7 +298,7 @@ Partial Public Class Frm_Menu
                         If stringa_pulita.Length >= 18 Then
                             If Mid(stringa_pulita, 1, 18) = "LEGGI IMPOSTAZIONI" Then
                                 CONCATENA_IMPOSTAZIONI = True
-                                TXT_LOG.AppendText("DOWNLOAD IMPOSTAZIONI" & Chr(13) & Chr(10))
+                                TXT_LOG.AppendText("DOWNLOAD IMPOSTAZIONI" & vbCrLf)
                             End If
                         End If
                         'SCARICO NEL FORM DI GESTIONE LE IMPOSTAZIONI RICEVUTE

@@ -244,14 +244,13 @@ Partial Public Class Frm_Menu
         ' An open connection is detected only by this exact status bar text. Any other text
         ' triggers the stronger warning.
         If StrComp(StatusBar_PC.Text, "Connessione PC: Disattiva") <> 0 Then
-            ' 36 is MsgBoxStyle.Question (32) plus YesNo (4).
-            If MsgBox("E' attualmente attiva una connessione tra Localizzatore e PC, si consiglia di terminare la connessione attiva prima di proseguire." & Chr(13) & "Scegliere 'Sì' se si desidera uscire, oppure scegliere 'No' se si desidera ritornare al software.", 36, "Connessione attiva...") = MsgBoxResult.Yes Then
+            If MsgBox("E' attualmente attiva una connessione tra Localizzatore e PC, si consiglia di terminare la connessione attiva prima di proseguire." & vbCr & "Scegliere 'Sì' se si desidera uscire, oppure scegliere 'No' se si desidera ritornare al software.", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Connessione attiva...") = MsgBoxResult.Yes Then
                 Me.Close()
             Else
                 Exit Sub
             End If
         Else
-            If MsgBox("Sicuro di volere chiudere il software?", 36, "Uscita") = MsgBoxResult.Yes Then
+            If MsgBox("Sicuro di volere chiudere il software?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Uscita") = MsgBoxResult.Yes Then
                 Me.Close()
             Else
                 Exit Sub

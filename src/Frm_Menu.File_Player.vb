@@ -762,7 +762,7 @@ Partial Public Class Frm_Menu
                 Tool_COM_PC.Pushed = False
                 Funzione_OFF()
 
-                MsgBox("L'unità di localizzazione non risponde ai comandi impartiti." & Chr(13) & "Il localizzatore potrebbe essere occupato nell'eseguire altri comandi, pertanto riprovare ad eseguire il comando in un secondo momento.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Errore Comunicazione")
+                MsgBox("L'unità di localizzazione non risponde ai comandi impartiti." & vbCr & "Il localizzatore potrebbe essere occupato nell'eseguire altri comandi, pertanto riprovare ad eseguire il comando in un secondo momento.", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Errore Comunicazione")
             End If
         End If
     End Sub
