@@ -186,11 +186,11 @@ Public Class Frm_Impostazioni
 
     Private Sub BT_c_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BT_c.Click
         If TXT_Numero.Text.Length > 0 Then
-            Dim vcLen As Object = TXT_Numero.Text.Length
+            Dim lunghezza As Object = TXT_Numero.Text.Length
             ' Drops the last character, for example "+390" becomes "+39". The length check above
-            ' keeps vcLen - 1 from reaching -1.
-            Dim rtAns As String = Mid(TXT_Numero.Text, 1, vcLen - 1)
-            TXT_Numero.Text = rtAns
+            ' keeps lunghezza - 1 from reaching -1.
+            Dim testo As String = Mid(TXT_Numero.Text, 1, lunghezza - 1)
+            TXT_Numero.Text = testo
         End If
         Controlla_PrimoCHR()
     End Sub

@@ -478,9 +478,9 @@ Partial Public Class Frm_Menu
         End Select
     End Sub
     Private Function INI_Impostazioni_Valido(ByVal percorso As String) As Boolean
-        Dim stino As String = Leggi_INI(percorso, "IMPOSTAZIONI", "Localizzatore_IMEI")
+        Dim imei As String = Leggi_INI(percorso, "IMPOSTAZIONI", "Localizzatore_IMEI")
         ' The settings file counts as valid only if the Localizzatore_IMEI key is not empty.
-        If stino.Length > 0 Then
+        If imei.Length > 0 Then
             Return True
         Else
             Return False
@@ -591,7 +591,7 @@ Partial Public Class Frm_Menu
         'Funzione speciale in WRITE per invio sequenze di caratteri in stringhe
         'ritardate da 0,5 secondi l'una dalla successiva
         Dim CARATTERE As String
-        Dim ZEROS As Integer
+        Dim CODICE As Integer
         Dim i As Integer
         Dim LOCAZIONE As String
 
@@ -613,8 +613,8 @@ Partial Public Class Frm_Menu
                 CARATTERE = Mid(stringa, FUNZIONE_STR_W_NCHR, 1)
                 ' The decimal character code is sent rather than the character itself, padded to
                 ' three digits. For example, "A" gives 65, which is sent as "065".
-                ZEROS = Asc(CARATTERE)
-                CARATTERE = ZEROS
+                CODICE = Asc(CARATTERE)
+                CARATTERE = CODICE
                 i = CARATTERE.Length + 1
                 Do Until i > 3
                     CARATTERE = "0" & CARATTERE

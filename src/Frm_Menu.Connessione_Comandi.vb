@@ -587,47 +587,47 @@ Partial Public Class Frm_Menu
 
         If FUNZIONE <> "" Then
             If FUNZIONE_OK = False Then
-                Dim tp As Integer
+                Dim tipo_invio As Integer
 
-                ' Functions not listed here, such as "C", "P" and "U", keep tp at 0 and send
-                ' FUNZIONE_STR.
+                ' Functions not listed here, such as "C", "P" and "U", keep tipo_invio at 0 and
+                ' send FUNZIONE_STR.
                 Select Case FUNZIONE
                     Case "A"
                         'Formato impostazione: serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "D"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "E"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "F"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "I"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "i"
                         'Formato impostazione: 'serial='2'
-                        tp = 2
+                        tipo_invio = 2
                     Case "M"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "p"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "R"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "S"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "W"
                         'Formato impostazione: 'serial='0'
-                        tp = 0
+                        tipo_invio = 0
                     Case "w"
                         'Formato impostazione: 'serial='w'
-                        tp = 1
+                        tipo_invio = 1
                 End Select
 
                 'Se scaduto il numero di tentativi mandata comando ON
@@ -640,7 +640,7 @@ Partial Public Class Frm_Menu
                     'ProgressBar reimposta al suo massimo
                     PROGRESSBAR_ENABLE = True
 
-                    Select Case tp
+                    Select Case tipo_invio
                         Case 0
                             Invio_Seriale(FUNZIONE_STR)
                         Case 1
@@ -661,13 +661,13 @@ Partial Public Class Frm_Menu
     End Sub
 
     Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        Dim cr As String
+        Dim tasto As String
         '*************************************************************
         '****************** DEBUG manuale 2000 ***********************
         '*************************************************************
         'Invia i caratteri del TextBox nell'oggetto seriale per il debug
-        cr = e.KeyChar
-        MSComm1.Output = cr
+        tasto = e.KeyChar
+        MSComm1.Output = tasto
     End Sub
 
     Private Sub Completa_Stringa_W(ByRef stringa As String, ByVal num_caratteri As Integer)

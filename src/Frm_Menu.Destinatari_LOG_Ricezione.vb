@@ -36,37 +36,37 @@ Partial Public Class Frm_Menu
     ''' The value stays within 0-255, so it fits the single character sent.
     ''' </summary>
     Private Sub BT_DestinatariSMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariSMS.Click
-        Dim Val_ As Integer = 0
-        If CHK_DestinatariSMS1.Checked Then Val_ += 1
-        If CHK_DestinatariSMS2.Checked Then Val_ += 2
-        If CHK_DestinatariSMS3.Checked Then Val_ += 4
-        If CHK_DestinatariSMS4.Checked Then Val_ += 8
-        If CHK_DestinatariSMS5.Checked Then Val_ += 16
-        If CHK_DestinatariSMS6.Checked Then Val_ += 32
-        If CHK_DestinatariSMS7.Checked Then Val_ += 64
-        If CHK_DestinatariSMS8.Checked Then Val_ += 128
+        Dim Maschera As Integer = 0
+        If CHK_DestinatariSMS1.Checked Then Maschera += 1
+        If CHK_DestinatariSMS2.Checked Then Maschera += 2
+        If CHK_DestinatariSMS3.Checked Then Maschera += 4
+        If CHK_DestinatariSMS4.Checked Then Maschera += 8
+        If CHK_DestinatariSMS5.Checked Then Maschera += 16
+        If CHK_DestinatariSMS6.Checked Then Maschera += 32
+        If CHK_DestinatariSMS7.Checked Then Maschera += 64
+        If CHK_DestinatariSMS8.Checked Then Maschera += 128
 
         FUNZIONE_STR_W_LOC = 1021
         FUNZIONE_STR_W_NCHR = 1
-        FUNZIONE_STR_W = VB.Chr(Val_)
+        FUNZIONE_STR_W = VB.Chr(Maschera)
         Completa_Stringa_W(FUNZIONE_STR_W, 1)
         Funzione_ON("W")
     End Sub
 
     Private Sub BT_DestinatariMAIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_DestinatariMAIL.Click
-        Dim Val_ As Integer = 0
-        If CHK_DestinatariMAIL1.Checked Then Val_ += 1
-        If CHK_DestinatariMAIL2.Checked Then Val_ += 2
-        If CHK_DestinatariMAIL3.Checked Then Val_ += 4
-        If CHK_DestinatariMAIL4.Checked Then Val_ += 8
-        If CHK_DestinatariMAIL5.Checked Then Val_ += 16
-        If CHK_DestinatariMAIL6.Checked Then Val_ += 32
-        If CHK_DestinatariMAIL7.Checked Then Val_ += 64
-        If CHK_DestinatariMAIL8.Checked Then Val_ += 128
+        Dim Maschera As Integer = 0
+        If CHK_DestinatariMAIL1.Checked Then Maschera += 1
+        If CHK_DestinatariMAIL2.Checked Then Maschera += 2
+        If CHK_DestinatariMAIL3.Checked Then Maschera += 4
+        If CHK_DestinatariMAIL4.Checked Then Maschera += 8
+        If CHK_DestinatariMAIL5.Checked Then Maschera += 16
+        If CHK_DestinatariMAIL6.Checked Then Maschera += 32
+        If CHK_DestinatariMAIL7.Checked Then Maschera += 64
+        If CHK_DestinatariMAIL8.Checked Then Maschera += 128
 
         FUNZIONE_STR_W_LOC = 1022
         FUNZIONE_STR_W_NCHR = 1
-        FUNZIONE_STR_W = VB.Chr(Val_)
+        FUNZIONE_STR_W = VB.Chr(Maschera)
         Completa_Stringa_W(FUNZIONE_STR_W, 1)
         Funzione_ON("W")
     End Sub

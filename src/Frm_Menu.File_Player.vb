@@ -492,13 +492,13 @@ Partial Public Class Frm_Menu
 
     Private Sub HScrollBar1_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles HScrollBar1.Scroll
 
-        Dim min As String
-        ' min is a String, so Value * 5 is stored as text and converted back for the division and
-        ' the product. Value 2 gives "10", a label of 1s and an Interval of 1000 ms; each step of
-        ' the bar adds 0.5 s.
-        min = Me.HScrollBar1.Value * 5 'valore da 1 a 20 secondi
-        Me.LBL_Intervallo.Text = "Intervallo: " & (min / 10) & "s"
-        Me.Timer_Play.Interval = min * 100
+        Dim decimi As String
+        ' decimi is a String, so Value * 5 is stored as text and converted back for the division
+        ' and the product. Value 2 gives "10", a label of 1s and an Interval of 1000 ms; each step
+        ' of the bar adds 0.5 s.
+        decimi = Me.HScrollBar1.Value * 5 'valore da 1 a 20 secondi
+        Me.LBL_Intervallo.Text = "Intervallo: " & (decimi / 10) & "s"
+        Me.Timer_Play.Interval = decimi * 100
 
     End Sub
 

@@ -211,17 +211,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail1.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail1.Text.Length >= 6 Then
             For i = 1 To TXT_Mail1.Text.Length
-                If Mid(TXT_Mail1.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail1.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail1.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail1.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(1) & Chr(TXT_Mail1.Text.Length - 1) & TXT_Mail1.Text
             Else
@@ -234,17 +234,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail2.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail2.Text.Length >= 6 Then
             For i = 1 To TXT_Mail2.Text.Length
-                If Mid(TXT_Mail2.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail2.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail2.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail2.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 ' Slot 2 uses the same record layout: slot byte, length minus one, then the
                 ' address.
@@ -259,17 +259,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail3.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail3.Text.Length >= 6 Then
             For i = 1 To TXT_Mail3.Text.Length
-                If Mid(TXT_Mail3.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail3.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail3.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail3.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(3) & Chr(TXT_Mail3.Text.Length - 1) & TXT_Mail3.Text
             Else
@@ -282,17 +282,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail4.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail4.Text.Length >= 6 Then
             For i = 1 To TXT_Mail4.Text.Length
-                If Mid(TXT_Mail4.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail4.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail4.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail4.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(4) & Chr(TXT_Mail4.Text.Length - 1) & TXT_Mail4.Text
             Else
@@ -305,17 +305,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail5.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail5.Text.Length >= 6 Then
             For i = 1 To TXT_Mail5.Text.Length
-                If Mid(TXT_Mail5.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail5.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail5.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail5.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(5) & Chr(TXT_Mail5.Text.Length - 1) & TXT_Mail5.Text
             Else
@@ -328,17 +328,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail6.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail6.Text.Length >= 6 Then
             For i = 1 To TXT_Mail6.Text.Length
-                If Mid(TXT_Mail6.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail6.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail6.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail6.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(6) & Chr(TXT_Mail6.Text.Length - 1) & TXT_Mail6.Text
             Else
@@ -351,17 +351,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail7.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail7.Text.Length >= 6 Then
             For i = 1 To TXT_Mail7.Text.Length
-                If Mid(TXT_Mail7.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail7.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail7.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail7.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(7) & Chr(TXT_Mail7.Text.Length - 1) & TXT_Mail7.Text
             Else
@@ -374,17 +374,17 @@ Partial Public Class Frm_Menu
 
     Private Sub BT_Mail8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Mail8.Click
         ' Scrittura dell'indirizzo mail
-        Dim PuntoChiocciola_Presenti As Boolean = False
-        Dim E_Commerciale_Presente As Boolean = False
+        Dim Chiocciola_Presente As Boolean = False
+        Dim Punto_Presente As Boolean = False
         Dim i As Integer
         If TXT_Mail8.Text.Length >= 6 Then
             For i = 1 To TXT_Mail8.Text.Length
-                If Mid(TXT_Mail8.Text, i, 1) = "@" Then PuntoChiocciola_Presenti = True
-                If PuntoChiocciola_Presenti = True Then
-                    If Mid(TXT_Mail8.Text, i, 1) = "." Then E_Commerciale_Presente = True
+                If Mid(TXT_Mail8.Text, i, 1) = "@" Then Chiocciola_Presente = True
+                If Chiocciola_Presente = True Then
+                    If Mid(TXT_Mail8.Text, i, 1) = "." Then Punto_Presente = True
                 End If
             Next i
-            If PuntoChiocciola_Presenti = True And E_Commerciale_Presente = True Then
+            If Chiocciola_Presente = True And Punto_Presente = True Then
                 Funzione_ON("p")
                 FUNZIONE_STR_p = Chr(8) & Chr(TXT_Mail8.Text.Length - 1) & TXT_Mail8.Text
             Else

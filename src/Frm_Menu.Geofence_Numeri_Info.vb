@@ -288,16 +288,16 @@ Partial Public Class Frm_Menu
         Controlla_PrimoCHR()
     End Sub
     Private Sub BT_c_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_c.Click
-        Dim A0
-        Dim A1 As String
+        Dim lunghezza
+        Dim testo As String
 
         ' The guard keeps Mid from getting a length of -1, which throws.
         If TXT_Numeri_Numero.Text.Length > 0 Then
-            A0 = TXT_Numeri_Numero.Text.Length
+            lunghezza = TXT_Numeri_Numero.Text.Length
             ' Drops the last character. If that was the "+", the keypad goes back to its empty
             ' state.
-            A1 = Mid(TXT_Numeri_Numero.Text, 1, A0 - 1)
-            TXT_Numeri_Numero.Text = A1
+            testo = Mid(TXT_Numeri_Numero.Text, 1, lunghezza - 1)
+            TXT_Numeri_Numero.Text = testo
         End If
         Controlla_PrimoCHR()
 
