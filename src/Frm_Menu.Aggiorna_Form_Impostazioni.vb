@@ -50,7 +50,7 @@ Partial Public Class Frm_Menu
                 ' Versions below 6, and 255, are stored as "1". Values above 255 keep their number
                 ' but still get the hh/mm layout.
                 If (CDbl(FIRMWARE_VERSIONE) < 6) Or (CDbl(FIRMWARE_VERSIONE) = 255) Then
-                    FIRMWARE_VERSIONE = CStr(1)
+                    FIRMWARE_VERSIONE = "1"
                 End If
                 '05 Versione pre-versione 6
                 LBL_AutoreportMOV_hms.Location = New System.Drawing.Point(144, 40)
@@ -287,7 +287,7 @@ Partial Public Class Frm_Menu
                     CMB_DestinatariGeofence.SelectedIndex = 6
             End Select
             'GEOFENCE - RICERCA ZONE
-            AppoggioStringhe = Split(CStr(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Geofence_Coordinate1")), "/")           'bene
+            AppoggioStringhe = Split(Leggi_INI(PERCORSO_INI_IMP_LOC, "IMPOSTAZIONI", "Geofence_Coordinate1"), "/")           'bene
             'controllo la prima coordinata (ID).
             If AppoggioStringhe(0).Length > 0 Then
                 CMB_GeofenceID.SelectedIndex = 0

@@ -455,28 +455,9 @@ Partial Public Class Frm_Menu
                 campi(9) = strN 'Converte lo stato recupe. bat(punto 8-9)
             End If
 
-            ' The output line is the ten fields joined by tabs, 19 slots in all.
-            Dim record(18) As String
-            record(0) = campi(0)
-            record(1) = vbTab
-            record(2) = campi(1)
-            record(3) = vbTab
-            record(4) = campi(2)
-            record(5) = vbTab
-            record(6) = campi(3)
-            record(7) = vbTab
-            record(8) = campi(4)
-            record(9) = vbTab
-            record(10) = campi(5)
-            record(11) = vbTab
-            record(12) = campi(6)
-            record(13) = vbTab
-            record(14) = campi(7)
-            record(15) = vbTab
-            record(16) = campi(8)
-            record(17) = vbTab
-            record(18) = campi(9)
-            Dim val_da_scrivere As String = String.Concat(record)
+            ' The output line is the ten fields joined by tabs.
+            Dim val_da_scrivere As String = campi(0) & vbTab & campi(1) & vbTab & campi(2) & vbTab & campi(3) & vbTab & _
+                campi(4) & vbTab & campi(5) & vbTab & campi(6) & vbTab & campi(7) & vbTab & campi(8) & vbTab & campi(9)
 
             Scrivi_File(val_da_scrivere)
 

@@ -279,7 +279,7 @@ Partial Public Class Frm_Menu
 
             ' While FUNZIONE is "D" or "I", received data is still accumulated but not shown in
             ' the log.
-            If StrComp(CStr(FUNZIONE), "D") <> 0 And StrComp(CStr(FUNZIONE), "I") <> 0 Then
+            If StrComp(FUNZIONE, "D") <> 0 And StrComp(FUNZIONE, "I") <> 0 Then
                 TXT_LOG.AppendText(str)
             End If
 

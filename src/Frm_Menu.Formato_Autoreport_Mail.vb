@@ -98,7 +98,6 @@ Partial Public Class Frm_Menu
                 TXT_GPRSUsername.Text = ""
                 TXT_GPRSPassword.Text = ""
         End Select
-        Dim TEMPO As Integer
     End Sub
 
     Private Sub BT_AutoreportImpostaMOV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_AutoreportImpostaMOV.Click
@@ -509,16 +508,15 @@ Partial Public Class Frm_Menu
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Apro il file contenente i formati vari per l'invio delle coordinate
-        Dim Path As String = PERCORSO_SFW
         ' The folder path is joined to the file name directly, so PERCORSO_SFW must end with a
         ' path separator.
-        If File.Exists(Path & "FormatoCoordinata.txt") Then
+        If File.Exists(PERCORSO_SFW & "FormatoCoordinata.txt") Then
             ' Mono non passa un documento al programma che lo apre (Process.Start di un file non
             ' eseguibile fallisce): su Linux il file va a xdg-open, con un percorso senza "\".
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                System.Diagnostics.Process.Start("xdg-open", """" & Replace(Path, "\", "/") & "FormatoCoordinata.txt""")
+                System.Diagnostics.Process.Start("xdg-open", """" & Replace(PERCORSO_SFW, "\", "/") & "FormatoCoordinata.txt""")
             Else
-                System.Diagnostics.Process.Start(Path & "FormatoCoordinata.txt")
+                System.Diagnostics.Process.Start(PERCORSO_SFW & "FormatoCoordinata.txt")
             End If
         Else
             MsgBox("Il file contenente le indicazione sui vari formati è stato cancellato. Installare nuovamente il programma o ripristinare il file.", MsgBoxStyle.Exclamation, "File non trovato")
