@@ -1,6 +1,6 @@
 Public Class Frm_Impostazioni_Fuso
 
-    Private Sub Frm_Impostazioni_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Impostazioni_Fuso_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' The order of these entries is the stored format: the index is saved as Fuso_Orario and
@@ -59,7 +59,7 @@ Public Class Frm_Impostazioni_Fuso
         Me.Close()
     End Sub
 
-    Private Sub Frm_Impostazioni_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub Frm_Impostazioni_Fuso_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         e.Cancel = False
     End Sub
 
