@@ -490,16 +490,16 @@ Public Class Frm_Geofence
     Private Sub BT_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_C.Click
         'cancella, se coordinata = 40**2.941, togli due e va a 40**2.9, togli un carattere e va a 40**2.
         Dim i As Integer
-        Dim a As String
+        Dim testo As String
 
-        a = ""
+        testo = ""
         ' On empty text the loop does not run and the text stays empty. C is off at length 0
         ' anyway.
         For i = 1 To TXT_Coordinata.Text.Length - 1
-            a = a & Mid(TXT_Coordinata.Text, i, 1)
+            testo = testo & Mid(TXT_Coordinata.Text, i, 1)
         Next i
 
-        TXT_Coordinata.Text = a
+        TXT_Coordinata.Text = testo
 
         ' The keys must be recomputed after a deletion. For example, deleting the point must turn
         ' the point key back on and the digits off.

@@ -929,8 +929,7 @@ Module Funzioni
         Dim temp_g As Integer, temp_m As Integer, temp_a As Integer
         Dim temp2 As String, ora_aggiunta, ora_totale As String
         Dim ora_ins As Integer, ora_uscita, lista() As String
-        Dim i As Integer, data_finale As String, fuso_locale As Double
-        Dim data_tem, ora_temp As String, ora_ordinata As String
+        Dim i As Integer, data_finale As String
         Dim divisione As Integer, data_temp As Date
 
         ' fuso orario non utilizzato: data e ora restano come sono 
